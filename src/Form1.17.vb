@@ -1,7 +1,6 @@
 Imports System.IO
 Imports System.IO.StreamReader
 Imports System.Text.RegularExpressions
-Imports System.String
 Imports Microsoft.VisualBasic.FileIO.FileSystem
 Imports System.Drawing.Printing
 Imports System.Enum

@@ -434,7 +434,7 @@ Partial Public Class Form1
         Dim sArgs() As String = SplitQuotedArgs(sParam)
         Dim i As Integer
         For i = LBound(sArgs) To UBound(sArgs)
-            Dim arg As String = sArgs(i)
+            Dim arg As String = Replace(sArgs(i), """", "")
 
             ' File.GetAttributes throws for a path that does not exist. A folder passed while
             ' CheckBox8 is unchecked falls into the else branch and is added as a single row.
@@ -456,7 +456,7 @@ Partial Public Class Form1
                     DataGridView1.Rows(nInc).Cells(3).Value = sPathName  'file path
 
                     'Update dates
-                    Call UpdateFileDates(arg, nInc) 'update file information
+                    Call UpdateFileDates(foundFile, nInc) 'update file information
 
                 Next
             Else

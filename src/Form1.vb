@@ -237,6 +237,7 @@ Partial Public Class Form1
     Private nRowPos As Short
     Private NewPage As Boolean
     Private nPageNo As Short
+    Private nRowsPerPage As Short
     Private Header As String
     Private bTemp1 As Boolean
     Private sLongMonthName, sShortMonthName, sLongDayName, sShortDayName, sDayPart, sMonthPart, sYearPart, sPrePart, sPostPart As String

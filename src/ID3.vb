@@ -1,7 +1,7 @@
 Option Explicit On
 
 Public Class ID3
-    Inherits ID3Parser
+    Implements ID3Parser
   
     Dim App_path = System.Windows.Forms.Application.StartupPath & "\"
     Private Const PLUGIN_Shortname As String = "ID3v2 Tag"
@@ -210,18 +210,18 @@ Public Class ID3
             End If
         End If
 
-        set_TTAG("TIT2", Title)
-        set_TTAG("TALB", Album)
-        set_TTAG("TPE1", Artist)
-        set_TTAG("TYER", Year)
+        TTAG("TIT2") = Title
+        TTAG("TALB") = Album
+        TTAG("TPE1") = Artist
+        TTAG("TYER") = Year
         If Track <> "" Then
-            set_TTAG("TRCK", Track)
+            TTAG("TRCK") = Track
         End If
         If Genre <> "" Then
-            set_TTAG("TCON", Genre)
+            TTAG("TCON") = Genre
         End If
         If Comment <> "" Then
-            set_TTAG("COMM", Comment)
+            TTAG("COMM") = Comment
         End If
     End Sub
 
@@ -247,7 +247,7 @@ Public Class ID3
 
     End Sub
 
-    Public Function GetId3() As Boolean
+    Public Function GetId3() As Boolean Implements ID3Parser.GetId3
         ' Lecture du fichier Tag
         On Error Resume Next
 
@@ -352,8 +352,8 @@ Public Class ID3
                     sLength = getMP3Duration(Tag, FileLen(Filename) - iLenTag - 10)
                     FileClose(1)
 
-                    If get_TTAG("TLEN") <> "" And My.Forms.Settings.CheckBox17.Checked = True Then
-                        sLength = get_TTAG("TLEN")
+                    If TTAG("TLEN") <> "" And My.Forms.Settings.CheckBox17.Checked = True Then
+                        sLength = TTAG("TLEN")
                     End If
                 Else
                     FileClose(1)
@@ -405,7 +405,7 @@ Public Class ID3
 
                 If data <> "" Then
 
-                    set_TTAG(UCase(TagId), data)
+                    TTAG(UCase(TagId)) = data
                 End If
             Case "WEBL", "WPB" ' Type W
 
@@ -637,7 +637,7 @@ Public Class ID3
 
 #Region "Public Methods"
 
-    Public Function SaveId3() As Boolean
+    Public Function SaveId3() As Boolean Implements ID3Parser.SaveId3
         Dim i As Short
         Dim frame As ID3v2Frame
         Dim frameHeader As ID3v2FrameHeader
@@ -884,7 +884,7 @@ Public Class ID3
     End Function
 
 
-    Public Sub RemoveId3()
+    Public Sub RemoveId3() Implements ID3Parser.RemoveId3
         Dim sfile As String = ""
         Dim frameHeader As ID3v2FrameHeader
         Dim frameHeader2 As ID3v22FrameHeader
@@ -1212,40 +1212,48 @@ Public Class ID3
         Get_nbAPIC = id3Info.nbAPIC
     End Function
 
-    Public Function get_PictureType(ByVal index As Short) As Short
-        get_PictureType = id3Info.APIC(index).Picture_Type
-    End Function
-    Public Function get_PictureDescr(ByVal index As Short) As String
-        get_PictureDescr = id3Info.APIC(index).Picture_Descr
-    End Function
-    Public Function get_PictureMIME(ByVal index As Short) As String
-        get_PictureMIME = id3Info.APIC(index).Type_Mime
-    End Function
     Public Function get_Picture(ByVal index As Short) As Image
         get_Picture = id3Info.APIC(index).Picture_Data
-    End Function
-    Public Function get_PictureData(ByVal index As Short) As String
-        get_PictureData = id3Info.APIC(index).sPicture_Data
     End Function
     Public Sub add_APIC()
         ReDim Preserve id3Info.APIC(id3Info.nbAPIC)
         id3Info.nbAPIC = id3Info.nbAPIC + 1
     End Sub
-    Public Sub set_PictureType(ByVal index As Short, ByVal Value As Short)
-        id3Info.APIC(index).Picture_Type = Value
-    End Sub
-    Public Sub set_PictureDescr(ByVal index As Short, ByVal Value As String)
-        id3Info.APIC(index).Picture_Descr = Value
-    End Sub
-    Public Sub set_PictureMIME(ByVal index As Short, ByVal Value As String)
-        id3Info.APIC(index).Type_Mime = Value
-    End Sub
+    Public Property PictureType(ByVal index As Short) As Short
+        Get
+            PictureType = id3Info.APIC(index).Picture_Type
+        End Get
+        Set(ByVal Value As Short)
+            id3Info.APIC(index).Picture_Type = Value
+        End Set
+    End Property
+    Public Property PictureDescr(ByVal index As Short) As String
+        Get
+            PictureDescr = id3Info.APIC(index).Picture_Descr
+        End Get
+        Set(ByVal Value As String)
+            id3Info.APIC(index).Picture_Descr = Value
+        End Set
+    End Property
+    Public Property PictureMIME(ByVal index As Short) As String
+        Get
+            PictureMIME = id3Info.APIC(index).Type_Mime
+        End Get
+        Set(ByVal Value As String)
+            id3Info.APIC(index).Type_Mime = Value
+        End Set
+    End Property
     Public Sub set_Picture(ByVal index As Short, ByVal Value As Image)
         id3Info.APIC(index).Picture_Data = Value
     End Sub
-    Public Sub set_PictureData(ByVal index As Short, ByVal Value As String)
-        id3Info.APIC(index).sPicture_Data = Value
-    End Sub
+    Public Property PictureData(ByVal index As Short) As String
+        Get
+            PictureData = id3Info.APIC(index).sPicture_Data
+        End Get
+        Set(ByVal Value As String)
+            id3Info.APIC(index).sPicture_Data = Value
+        End Set
+    End Property
     Public Sub remove_APIC(ByVal index As Short)
         Dim i As Integer
 
@@ -1258,33 +1266,41 @@ Public Class ID3
 
     '_________________________________________________________________________________________
 
-    Public Function get_nbCOMM() As Short
-        get_nbCOMM = id3Info.nbCOMM
-    End Function
+    Public ReadOnly Property nbCOMM() As Short
+        Get
+            nbCOMM = id3Info.nbCOMM
+        End Get
+    End Property
 
-    Public Function get_COMMlanguage(ByVal index As Short) As String
-        get_COMMlanguage = id3Info.COMM(index).lng
-    End Function
 
-    Public Function get_COMMDesc(ByVal index As Short) As String
-        get_COMMDesc = id3Info.COMM(index).shortDesc
-    End Function
-    Public Function get_COMM(ByVal index As Short) As String
-        get_COMM = id3Info.COMM(index).comments
-    End Function
     Public Sub add_COMM()
         ReDim Preserve id3Info.COMM(id3Info.nbCOMM)
         id3Info.nbCOMM = id3Info.nbCOMM + 1
     End Sub
-    Public Sub set_COMMLanguage(ByVal index As Short, ByVal Value As String)
-        id3Info.COMM(index).lng = Value
-    End Sub
-    Public Sub set_COMMDesc(ByVal index As Short, ByVal Value As String)
-        id3Info.COMM(index).shortDesc = Value
-    End Sub
-    Public Sub set_COMM(ByVal index As Short, ByVal Value As String)
-        id3Info.COMM(index).comments = Value
-    End Sub
+    Public Property COMMLanguage(ByVal index As Short) As String
+        Get
+            COMMLanguage = id3Info.COMM(index).lng
+        End Get
+        Set(ByVal Value As String)
+            id3Info.COMM(index).lng = Value
+        End Set
+    End Property
+    Public Property COMMDesc(ByVal index As Short) As String
+        Get
+            COMMDesc = id3Info.COMM(index).shortDesc
+        End Get
+        Set(ByVal Value As String)
+            id3Info.COMM(index).shortDesc = Value
+        End Set
+    End Property
+    Public Property COMM(ByVal index As Short) As String
+        Get
+            COMM = id3Info.COMM(index).comments
+        End Get
+        Set(ByVal Value As String)
+            id3Info.COMM(index).comments = Value
+        End Set
+    End Property
     Public Sub remove_COMM(ByVal index As Short)
         Dim i As Integer
         For i = index + 1 To id3Info.nbCOMM - 1
@@ -1441,18 +1457,8 @@ Public Class ID3
         id3Info.TTAG(id3Info.nbTTAG).data = data
         id3Info.nbTTAG = id3Info.nbTTAG + 1
     End Sub
-    Public Function get_TTAG(ByVal sTag As String) As String
-        Dim i As Integer
-        For i = 1 To id3Info.nbTTAG
-            If UCase(sTag) = id3Info.TTAG(i - 1).Tag Then
-                get_TTAG = id3Info.TTAG(i - 1).data
-                Exit Function
-            End If
-        Next
-        get_TTAG = ""
-    End Function
     Private Sub remove_TTAG(ByVal sTag As String)
-        If get_TTAG(sTag) = "" Then Exit Sub
+        If TTAG(sTag) = "" Then Exit Sub
         Dim i As Integer
         Dim j As Integer
         For i = 0 To id3Info.nbTTAG - 1
@@ -1466,23 +1472,35 @@ Public Class ID3
             End If
         Next
     End Sub
-    Public Sub set_TTAG(ByVal sTag As String, ByVal data As String)
-        Dim i As Integer
-        If data = "" Then
-            remove_TTAG(sTag)
-            Exit Sub
-        End If
-        If get_TTAG(sTag) <> "" Then
+    Public Property TTAG(ByVal sTag As String) As String
+        Get
+            Dim i As Integer
             For i = 1 To id3Info.nbTTAG
                 If UCase(sTag) = id3Info.TTAG(i - 1).Tag Then
-                    id3Info.TTAG(i - 1).data = data
-                    Exit Sub
+                    TTAG = id3Info.TTAG(i - 1).data
+                    Exit Property
                 End If
             Next
-        Else
-            add_TTAG(sTag, data)
-        End If
-    End Sub
+            TTAG = ""
+        End Get
+        Set(ByVal data As String)
+            Dim i As Integer
+            If data = "" Then
+                remove_TTAG(sTag)
+                Exit Property
+            End If
+            If TTAG(sTag) <> "" Then
+                For i = 1 To id3Info.nbTTAG
+                    If UCase(sTag) = id3Info.TTAG(i - 1).Tag Then
+                        id3Info.TTAG(i - 1).data = data
+                        Exit Property
+                    End If
+                Next
+            Else
+                add_TTAG(sTag, data)
+            End If
+        End Set
+    End Property
     Private Sub add_WTAG(ByVal sTag As String, ByVal data As String)
         If data = "" Or Not Len(sTag) = 4 Or Not UCase(sTag) Like "W*" Then
             Exit Sub
@@ -1536,51 +1554,51 @@ Public Class ID3
     End Sub
 #End Region
 #Region "Get"
-    Public Function GetTitle() As String
+    Public Function GetTitle() As String Implements ID3Parser.GetTitle
         Dim tmp As String
-        tmp = get_TTAG("TIT2")
-        If tmp = "" Then tmp = get_TTAG("TT2")
+        tmp = TTAG("TIT2")
+        If tmp = "" Then tmp = TTAG("TT2")
         GetTitle = tmp
     End Function
-    Public Function GetComment() As String
+    Public Function GetComment() As String Implements ID3Parser.GetComment
 
         Dim tmp As String
-        tmp = get_COMM(0)
+        tmp = COMM(0)
 
         GetComment = tmp
     End Function
-    Public Function GetArtist() As String
+    Public Function GetArtist() As String Implements ID3Parser.GetArtist
         Dim tmp As String
-        tmp = get_TTAG("TPE2")
-        If tmp = "" Then tmp = get_TTAG("TP2")
+        tmp = TTAG("TPE2")
+        If tmp = "" Then tmp = TTAG("TP2")
 
         GetArtist = tmp
     End Function
-    Public Function GetTrack() As String
+    Public Function GetTrack() As String Implements ID3Parser.GetTrack
         Dim tmp As String
-        tmp = get_TTAG("TRCK")
-        If tmp = "" Then tmp = get_TTAG("TRK")
+        tmp = TTAG("TRCK")
+        If tmp = "" Then tmp = TTAG("TRK")
         GetTrack = tmp
     End Function
-    Public Function GetYear() As String
+    Public Function GetYear() As String Implements ID3Parser.GetYear
         Dim tmp As String
-        tmp = get_TTAG("TYER")
-        If tmp = "" Then tmp = get_TTAG("TYE")
+        tmp = TTAG("TYER")
+        If tmp = "" Then tmp = TTAG("TYE")
         GetYear = tmp
     End Function
-    Public Function GetAlbum() As String
+    Public Function GetAlbum() As String Implements ID3Parser.GetAlbum
         Dim tmp As String
-        tmp = get_TTAG("TALB")
-        If tmp = "" Then tmp = get_TTAG("TAL")
+        tmp = TTAG("TALB")
+        If tmp = "" Then tmp = TTAG("TAL")
         GetAlbum = tmp
     End Function
-    Public Function GetGenre() As String
+    Public Function GetGenre() As String Implements ID3Parser.GetGenre
         Dim tmp As String
-        tmp = get_TTAG("TCON")
-        If tmp = "" Then tmp = get_TTAG("TCO")
+        tmp = TTAG("TCON")
+        If tmp = "" Then tmp = TTAG("TCO")
         GetGenre = tmp
     End Function
-    Public Function GetLength() As String
+    Public Function GetLength() As String Implements ID3Parser.GetLength
 
         '     TLEN         (Frame: "TLEN")    Song Length
         'This purpose of this Frame is to determine the specific length of the song. It's values represents the length of the song in ms.
@@ -1588,16 +1606,16 @@ Public Class ID3
         GetLength = sLength
     End Function
 #End Region
-    Public Function Version() As String
+    Public Function Version() As String Implements ID3Parser.Version
         Return PLUGIN_Version
     End Function
-    Public Function Name() As String
+    Public Function Name() As String Implements ID3Parser.Name
         Return PLUGIN_Fullname
     End Function
-    Public Function NameShort() As String
+    Public Function NameShort() As String Implements ID3Parser.NameShort
         Return PLUGIN_Shortname
     End Function
-    Public Function Description() As String
+    Public Function Description() As String Implements ID3Parser.Description
         Dim PLUGIN_Description As String = ""
         Return PLUGIN_Description
     End Function

@@ -5,6 +5,9 @@ Partial Public Class Settings
 
     Public sSpace As String
     Dim sHT As String
+    Private nTemplateNo As Integer
+    Private bAltFlag As Object = False
+    Private nAlt As Integer = 18
 
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents CheckBox8 As System.Windows.Forms.CheckBox

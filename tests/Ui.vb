@@ -1,0 +1,57 @@
+Imports System.Runtime.InteropServices
+Imports System.Threading
+Imports WindowsApplication1.My
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs each job on a thread of its own, so it gets new default forms (My.Forms is kept per
+''' thread), and hands files to Form1 on the command line as the program gets them.
+''' </summary>
+Module Ui
+    <DllImport("__Internal")>
+    Private Function mono_runtime_set_main_args(ByVal argc As Integer, ByVal argv() As IntPtr) As Integer
+    End Function
+
+    Public Sub Run(ByVal job As Action)
+        Dim oError As Exception = Nothing
+        Dim oThread As New Thread(Sub()
+                                      Try
+                                          job()
+                                      Catch ex As Exception
+                                          oError = ex
+                                      Finally
+                                          For Each oForm As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                              oForm.Dispose()
+                                          Next
+                                      End Try
+                                  End Sub)
+        oThread.SetApartmentState(ApartmentState.STA)
+        oThread.Start()
+        oThread.Join()
+        If oError IsNot Nothing Then Throw New Exception(oError.Message, oError)
+    End Sub
+
+    ''' <summary>
+    ''' Starts the main form as the program does, with these arguments on the command line.
+    ''' </summary>
+    Public Function StartForm1(ByVal ParamArray sArgs() As String) As Form1
+        Dim sArgv As New List(Of String) From {"WindowsApplication1.exe"}
+        sArgv.AddRange(sArgs)
+        mono_runtime_set_main_args(sArgv.Count, sArgv.Select(Function(s) Marshal.StringToHGlobalAnsi(s)).ToArray())
+        Dim oForm As Form1 = MyProject.Forms.Form1
+        oForm.Show()
+        Application.DoEvents()
+        Return oForm
+    End Function
+
+    ''' <summary>
+    ''' A new empty folder, with Windows path separators as the program uses them.
+    ''' </summary>
+    Public Function NewFolder() As String
+        Dim sFolder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(sFolder)
+        Environment.SetEnvironmentVariable("LOCALAPPDATA", sFolder)
+        Return sFolder.Replace("/", "\") & "\"
+    End Function
+End Module
