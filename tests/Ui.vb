@@ -55,3 +55,41 @@ Module Ui
         Return sFolder.Replace("/", "\") & "\"
     End Function
 End Module
+
+''' <summary>
+''' Answers the next modal dialog, which would otherwise block the test, from a timer.
+''' </summary>
+Module Dialogs
+    Public Sub WhenModal(ByVal job As Action(Of Form))
+        Dim oTimer As New Windows.Forms.Timer With {.Interval = 50}
+        Dim oOpen() As Form = Application.OpenForms.Cast(Of Form).ToArray()
+        AddHandler oTimer.Tick, Sub()
+                                    Dim oDialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso Not oOpen.Contains(f))
+                                    If oDialog Is Nothing Then Return
+                                    oTimer.Dispose()
+                                    job(oDialog)
+                                End Sub
+        oTimer.Start()
+    End Sub
+
+    Public Function Controls(ByVal oParent As Control) As IEnumerable(Of Control)
+        Return oParent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Controls(c)))
+    End Function
+
+    ''' <summary>
+    ''' Clicks the button whose caption, without its access key mark, starts with sCaption.
+    ''' </summary>
+    Public Sub ClickButton(ByVal oDialog As Form, ByVal sCaption As String)
+        Controls(oDialog).OfType(Of Button).First(Function(b) b.Text.Replace("&", "").StartsWith(sCaption)).PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next file dialog with this file.
+    ''' </summary>
+    Public Sub ChooseFile(ByVal sFile As String)
+        WhenModal(Sub(oDialog)
+                      Controls(oDialog).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = sFile
+                      ClickButton(oDialog, If(oDialog.Text.Contains("Save"), "Save", "Open"))
+                  End Sub)
+    End Sub
+End Module
