@@ -157,9 +157,8 @@ Partial Public Class Form1
                 myStreamWriter.WriteLine("Delim03=" & sDelim(2))
                 ' The blank line separates the single settings from the list sections that follow.
                 myStreamWriter.WriteLine("") 'add an empty line before saving arrays - for easier reading
-                ' The apostrophe list is written only while the software apostrophe option is
-                ' selected.
-                If Settings.RadioButton17.Checked = True Then 'only want to save these if Software Apostrophes selected - because they will not do anything if Windows system enabled
+                ' The apostrophe list is written only while it is to be kept in saved settings.
+                If Settings.CheckBox39.Checked = True Then 'only want to save these if Apostrophe List saving selected
                     myStreamWriter.WriteLine("[apostrophes]")
                     For k = 0 To sArray.Length - 1
                         myStreamWriter.WriteLine(sArray(k))

@@ -116,8 +116,8 @@ Partial Public Class Form1
                         Subst = False
                         Unicode = False
 
-                        'If the setting in the .exe to save templates is turned on, the arrays are allowed to load up and clear the committed apostrophes.
-                        If Settings.RadioButton17.Checked Then Settings.ListBox1.Items.Clear()
+                        'If the setting to save the apostrophe list is turned on, the arrays are allowed to load up and clear the committed apostrophes.
+                        If Settings.CheckBox39.Checked Then Settings.ListBox1.Items.Clear()
 
                     Case "[templates1]"
                         index = 0
@@ -690,7 +690,7 @@ Partial Public Class Form1
                             ' Blank lines are skipped without advancing the index, so the array
                             ' and list hold only non-empty entries with no gaps. The array is
                             ' grown by one element for each kept line.
-                            If Settings.RadioButton17.Checked And readLine <> "" Then
+                            If Settings.CheckBox39.Checked And readLine <> "" Then
                                 'resize array by one 
                                 ReDim Preserve sArray(index)
                                 sArray(index) = readLine

@@ -27,7 +27,7 @@ Partial Public Class Settings
             Load_Template(Form1.sReformatArray)
         End If
     End Sub
-    Private Sub CheckBox43_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox43_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox43.CheckedChanged
         ' Checked means tooltips are turned off on the main form.
         If CheckBox43.Checked = true Then
             Form1.ToolTip1.Active = False

@@ -3,8 +3,8 @@ Imports Microsoft.VisualBasic
 Partial Public Class Settings
     Inherits System.Windows.Forms.Form
 
-    Public sSpace As String
-    Dim sHT As String
+    Public sSpace As String = "{space}"
+    Dim sHT As String = vbTab
     Private nTemplateNo As Integer
     Private bAltFlag As Object = False
     Private nAlt As Integer = 18
@@ -87,7 +87,7 @@ Partial Public Class Settings
 
 #Region " Double-Click ListBoxes "
 
-    Private Sub ListBox1_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox1.DoubleClick
+    Private Sub ListBox1_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox1.MouseDoubleClick
         ' Math.Floor(e.Y / ItemHeight) is the row under the pointer. An item is added only when
         ' that row is past Count. For example, with ItemHeight 13 and 3 items, Y=52 is row 4 and
         ' adds an item, while Y=40 is row 3 and does nothing.
@@ -96,7 +96,7 @@ Partial Public Class Settings
         End If
     End Sub
 
-    Private Sub ListBox2_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox2.DoubleClick
+    Private Sub ListBox2_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox2.MouseDoubleClick
         ' Double-clicking the selected row edits it. Clicking far enough below the last item
         ' starts a new entry with empty text.
         If ListBox2.SelectedIndex = Math.Floor(e.Y / ListBox2.ItemHeight) Then
@@ -106,25 +106,25 @@ Partial Public Class Settings
         End If
     End Sub
 
-    Private Sub ListBox7_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox7.DoubleClick
+    Private Sub ListBox7_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox7.MouseDoubleClick
         If ListBox7.Items.Count < Math.Floor(e.Y / ListBox1.ItemHeight) Then
             AddWordCaseItem()
         End If
     End Sub
 
-    Private Sub ListBox3_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox3.DoubleClick
+    Private Sub ListBox3_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox3.MouseDoubleClick
         If ListBox3.Items.Count < Math.Floor(e.Y / ListBox1.ItemHeight) Then
             AddCaseItem()
         End If
     End Sub
 
-    Private Sub ListBox4_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox4.DoubleClick
+    Private Sub ListBox4_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox4.MouseDoubleClick
         If ListBox4.Items.Count < Math.Floor(e.Y / ListBox1.ItemHeight) Then
             AddCamelItem()
         End If
     End Sub
 
-    Private Sub ListBox5_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox5.DoubleClick
+    Private Sub ListBox5_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox5.MouseDoubleClick
         If ListBox5.SelectedIndex = Math.Floor(e.Y / ListBox5.ItemHeight) Then
             EditSubstItem()
         ElseIf ListBox5.Items.Count < Math.Floor(e.Y / ListBox5.ItemHeight) Then
@@ -132,7 +132,7 @@ Partial Public Class Settings
         End If
     End Sub
 
-    Private Sub ListBox8_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox8.DoubleClick
+    Private Sub ListBox8_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox8.MouseDoubleClick
         If ListBox8.SelectedIndex = Math.Floor(e.Y / ListBox8.ItemHeight) Then
             EditUnicodeItem()
         ElseIf ListBox8.Items.Count < Math.Floor(e.Y / ListBox8.ItemHeight) Then

@@ -13,7 +13,7 @@ Partial Public Class Settings
     Friend WithEvents CheckBox67 As System.Windows.Forms.CheckBox
     Friend WithEvents CheckBox68 As System.Windows.Forms.CheckBox
 
-    Private Sub Settings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Settings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' nTemplateNo must be 1 before RadioButton15 is checked. If that raises its CheckedChanged
         ' handler, the handler saves ListBox2 under the current nTemplateNo before loading the
         ' search templates.

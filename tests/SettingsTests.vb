@@ -14,13 +14,20 @@ Public Class SettingsTests
         oSettings.Button20.PerformClick()
     End Sub
 
+    ''' <summary>
+    ''' Opens Options > Settings and runs the job in it; the job closes the dialog.
+    ''' </summary>
+    Private Sub InSettings(ByVal oForm As Form1, ByVal job As Action(Of Settings))
+        Dialogs.WhenModal(Sub(oDialog) job(DirectCast(oDialog, Settings)))
+        oForm.SettingsToolStripMenuItem.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub Dialog1OkAddsAndCancelDoesNot()
         Ui.Run(Sub()
                    Ui.NewFolder()
                    Dim oForm As Form1 = Ui.StartForm1()
-                   Dialogs.WhenModal(Sub(oDialog)
-                                         Dim oSettings As Settings = DirectCast(oDialog, Settings)
+                   InSettings(oForm, Sub(oSettings)
                                          oSettings.TabControl1.SelectedTab = oSettings.TabPage13
                                          Dim nCount As Integer = oSettings.ListBox5.Items.Count
                                          AddSubstitute(oSettings, "Cancel")
@@ -31,7 +38,68 @@ Public Class SettingsTests
                                          Assert.Equal(nCount + 1, oSettings.ListBox5.Items.Count)
                                          oSettings.Cancel_Button.PerformClick()
                                      End Sub)
-                   oForm.SettingsToolStripMenuItem.PerformClick()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OpeningAndOkKeepTheLists()
+        Ui.Run(Sub()
+                   Ui.NewFolder()
+                   Dim oForm As Form1 = Ui.StartForm1()
+                   InSettings(oForm, Sub(oSettings)
+                                         Assert.Equal(4, oSettings.ListBox2.Items.Count)
+                                         oSettings.OK_Button.PerformClick()
+                                     End Sub)
+                   Assert.Equal(oForm.sRegExSearchDefault, oForm.sRegExSearchArray)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AddedEntriesSurviveSaveNowAndRestart()
+        Ui.Run(Sub()
+                   Ui.NewFolder()
+                   Dim oForm As Form1 = Ui.StartForm1()
+                   InSettings(oForm, Sub(oSettings)
+                                         oSettings.RadioButton1.Checked = True
+                                         oSettings.TabControl1.SelectedTab = oSettings.TabPage9
+                                         Dialogs.WhenModal(Sub(oInput)
+                                                               DirectCast(oInput, Input1).TextBox1.Text = "y'all"
+                                                               Dialogs.ClickButton(oInput, "OK")
+                                                           End Sub)
+                                         oSettings.Button2.PerformClick()
+                                         oSettings.TabControl1.SelectedTab = oSettings.TabPage13
+                                         AddSubstitute(oSettings, "OK")
+                                         oSettings.TabControl1.SelectedTab = oSettings.TabPage15
+                                         Dialogs.WhenModal(Sub(oAdd)
+                                                               DirectCast(oAdd, Dialog1).TextBox1.Text = "E9"
+                                                               DirectCast(oAdd, Dialog1).TextBox2.Text = "e"
+                                                               Dialogs.ClickButton(oAdd, "OK")
+                                                           End Sub)
+                                         oSettings.Button29.PerformClick()
+                                         Dialogs.WhenModal(Sub(oMessage) Dialogs.ClickButton(oMessage, "OK"))
+                                         oSettings.Button1.PerformClick()
+                                         oSettings.OK_Button.PerformClick()
+                                     End Sub)
+               End Sub)
+        Ui.Run(Sub()
+                   Dim oForm As Form1 = Ui.StartForm1()
+                   Assert.Contains("y'all", oForm.sArray)
+                   InSettings(oForm, Sub(oSettings) oSettings.OK_Button.PerformClick())
+                   Assert.Contains("zz|y", oForm.sSubstArray)
+                   Assert.Contains(ChrW(&HE9) & "|e", oForm.sUnicodeArray)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SpaceInTheSeparatorBoxBecomesTheToken()
+        Ui.Run(Sub()
+                   Ui.NewFolder()
+                   Dim oForm As Form1 = Ui.StartForm1()
+                   InSettings(oForm, Sub(oSettings)
+                                         oSettings.TextBox9.Text = "a b"
+                                         Assert.Equal("a{space}b", oSettings.TextBox9.Text)
+                                         oSettings.Cancel_Button.PerformClick()
+                                     End Sub)
                End Sub)
     End Sub
 End Class
