@@ -245,7 +245,7 @@ Partial Public Class Form1
         toolTip.SetToolTip(ContextMenuStrip1, "")
     End Sub
 
-    Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As MouseEventArgs) Handles PictureBox1.Click
         ' A right click saves the current image in the format it was decoded from. A left click
         ' hides the viewer and its browse controls.
         If e.Button = Windows.Forms.MouseButtons.Right Then

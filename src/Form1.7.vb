@@ -350,7 +350,7 @@ Partial Public Class Form1
                                                 ID3tag.add_COMM()
                                                 ' The comment is always written to slot 0, replacing
                                                 ' what was there.
-                                                ID3tag.COMMLanguage(0) = "English"
+                                                ID3tag.COMMLanguage(0) = "eng"
                                                 ID3tag.COMMDesc(0) = ""
                                                 ID3tag.COMM(0) = sComment
                                             End If

@@ -212,7 +212,7 @@ Public Class ID3
 
         TTAG("TIT2") = Title
         TTAG("TALB") = Album
-        TTAG("TPE1") = Artist
+        TTAG("TPE2") = Artist
         TTAG("TYER") = Year
         If Track <> "" Then
             TTAG("TRCK") = Track
@@ -243,7 +243,8 @@ Public Class ID3
         id3Info.nbWXXX = 0
         ReDim id3Info.TXXX(0)
         id3Info.nbTXXX = 0
-
+        TagVersion = Nothing
+        sLength = Nothing
 
     End Sub
 
@@ -323,7 +324,7 @@ Public Class ID3
                             If Not isID3v2Tag(frameHeader.id) Then
                                 Exit While
                             End If
-                            u = BitsToLowFrame(frameHeader.Size)
+                            If Header.version1 = 4 Then u = BitsToLow(frameHeader.Size) Else u = BitsToLowFrame(frameHeader.Size)
                             If u > FileLen(Filename) - Seek(1) + 1 Then
                                 Exit While
                             End If
@@ -855,7 +856,7 @@ Public Class ID3
 
             iGreyDate = Date.Now
             sLevel3Date = iGreyDate.ToString("yyMMMddhhmmss")
-            My.Computer.FileSystem.CopyFile(Filename, (Filename & "." & sLevel3Date & ".bak"))
+            My.Computer.FileSystem.MoveFile(Filename, (Filename & "." & sLevel3Date & ".bak"))
 
             If Header_origional.Identifier = "ID3" Then '... replace tag
                 sfile = Microsoft.VisualBasic.Mid(sfile, iOrigSize + 11)
@@ -928,7 +929,7 @@ Public Class ID3
 
                 iGreyDate = Date.Now
                 sLevel3Date = iGreyDate.ToString("yyMMMddhhmmss")
-                My.Computer.FileSystem.CopyFile(Filename, (Filename & "." & sLevel3Date & ".bak"))
+                My.Computer.FileSystem.MoveFile(Filename, (Filename & "." & sLevel3Date & ".bak"))
 
 
                 Try
@@ -951,7 +952,7 @@ Public Class ID3
                 FileClose(1)
                 If EndTagVersion1 = "TAG" Then
 
-                    sfile = Space(FileLen(Filename) - 127)
+                    sfile = Space(FileLen(Filename) - 128)
 
                     FileOpen(1, Filename, OpenMode.Binary, OpenAccess.ReadWrite, OpenShare.Shared)
 
@@ -1849,56 +1850,56 @@ Public Class ID3
         Dim nSize As Integer = CInt(Size(2))
 
         If Size(1) Then
-            If Size(2) And 1 Then
+            If Size(1) And 1 Then
                 nSize = nSize + 256
             End If
-            If Size(2) And 2 Then
+            If Size(1) And 2 Then
                 nSize = nSize + 512
             End If
-            If Size(2) And 4 Then
+            If Size(1) And 4 Then
                 nSize = nSize + 1024
             End If
-            If Size(2) And 8 Then
+            If Size(1) And 8 Then
                 nSize = nSize + 2048
             End If
-            If Size(2) And 16 Then
+            If Size(1) And 16 Then
                 nSize = nSize + 4096
             End If
-            If Size(2) And 32 Then
+            If Size(1) And 32 Then
                 nSize = nSize + 8192
             End If
-            If Size(2) And 64 Then
+            If Size(1) And 64 Then
                 nSize = nSize + 16384
             End If
-            If Size(2) And 128 Then
+            If Size(1) And 128 Then
                 nSize = nSize + 32768
             End If
         End If
 
         If Size(0) Then
 
-            If Size(1) And 1 Then
+            If Size(0) And 1 Then
                 nSize = nSize + 65536
             End If
-            If Size(1) And 2 Then
+            If Size(0) And 2 Then
                 nSize = nSize + 131072
             End If
-            If Size(1) And 4 Then
+            If Size(0) And 4 Then
                 nSize = nSize + 262144
             End If
-            If Size(1) And 8 Then
+            If Size(0) And 8 Then
                 nSize = nSize + 524288
             End If
-            If Size(1) And 16 Then
+            If Size(0) And 16 Then
                 nSize = nSize + 1048576
             End If
-            If Size(1) And 32 Then
+            If Size(0) And 32 Then
                 nSize = nSize + 2097152
             End If
-            If Size(1) And 64 Then
+            If Size(0) And 64 Then
                 nSize = nSize + 4194304
             End If
-            If Size(1) And 128 Then
+            If Size(0) And 128 Then
                 nSize = nSize + 8388608
             End If
         End If
