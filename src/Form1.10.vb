@@ -389,9 +389,9 @@ Partial Public Class Form1
             v1 = sSimulate(0, n)
             DataGridView1.Rows(n).Cells(2).Value = sSimulate(0, n) 'load cell with old name
             v3 = DataGridView1.Rows(n).Cells(3).Value
-            ' The path cell is joined straight to the name, so it must end with a separator. Every
-            ' row is renamed back, including rows whose name never changed.
-            FileSystem.Rename(v3 & v2, v3 & v1) 'renames the actual file
+            ' The path cell is joined straight to the name, so it must end with a separator. Only
+            ' rows whose name changed are renamed back.
+            If v2 <> v1 Then FileSystem.Rename(v3 & v2, v3 & v1) 'renames the actual file
         Next
 
         ' Disabled so the same undo cannot be applied twice to names that are already restored.

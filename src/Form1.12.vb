@@ -471,12 +471,16 @@ Partial Public Class Form1
             ' ReDim Preserve can only resize the last dimension, so the first must stay nMax. Each
             ' snapshot row holds one name per grid row.
             ReDim Preserve sSimulate(nMax, DataGridView1.Rows.Count)
+            ReDim Preserve dSimulate1(nMax, DataGridView1.Rows.Count)
+            ReDim Preserve dSimulate2(nMax, DataGridView1.Rows.Count)
 
             For x = 0 To DataGridView1.Rows.Count - 1
 
-                ' A snapshot of every column-2 name is taken before the edit starts and stored at
-                ' the current undo index.
+                ' A snapshot of every column-2 name and both dates is taken before the edit starts
+                ' and stored at the current undo index.
                 sSimulate(nSimIndex, x) = DataGridView1.Rows(x).Cells(2).Value.ToString
+                dSimulate1(nSimIndex, x) = DataGridView1.Rows(x).Cells(4).Value.ToString
+                dSimulate2(nSimIndex, x) = DataGridView1.Rows(x).Cells(5).Value.ToString
 
             Next
 

@@ -441,6 +441,7 @@ Partial Public Class Form1
             If (File.GetAttributes(arg) And FileAttributes.Directory) = FileAttributes.Directory And CheckBox8.Checked = True Then
                 'its a folder - add all the files it contains
                 For Each foundFile As String In My.Computer.FileSystem.GetFiles(arg, SearchOpt, "*.*")
+                    foundFile = Replace(foundFile, "/", "\") ' Mono lists the files with "/"
                     DataGridView1.Rows.Add()
                     ' This local nInc is the row index. It hides the form-level nInc that holds
                     ' the renumber direction.

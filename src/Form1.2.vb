@@ -324,7 +324,7 @@ Partial Public Class Form1
     Private bEditingFilename As Boolean = False
 
     'Month Names and Day Names
-    Private sMonthText() As String = New String() {"January", "Febuary", "March", "April", "May", "June", "July", "August", "September", "October", "November", "December"}
+    Private sMonthText() As String = New String() {"January", "February", "March", "April", "May", "June", "July", "August", "September", "October", "November", "December"}
     ''' <summary>
     ''' The list starts at Monday, while .NET DayOfWeek numbers Sunday as 0, so an index taken from
     ''' DayOfWeek needs shifting. Month names start at January in slot 0, so Month - 1 indexes them.
@@ -335,9 +335,9 @@ Partial Public Class Form1
     ''' Each entry starts with a plain form, followed by space-separated letters that look like it.
     ''' For example, "AE Æ Ǣ Ǽ" pairs Æ with the two-letter AE.
     ''' </summary>
-    Private sAccent() As String = New String() {"A À Á Â Ã Ä Å Ā Ă Ą", "a á â ã ä å ā ă ą", "AE Æ Ǣ Ǽ", "ae æ ǣ ǽ", "B ß Ɓ Ƀ Β", "b ƀ Ƃ ƃ Ƅ ƅ", "C Ç Ć Ĉ Ċ Č", _
+    Private sAccent() As String = New String() {"A À Á Â Ã Ä Å Ā Ă Ą", "a à á â ã ä å ā ă ą", "AE Æ Ǣ Ǽ", "ae æ ǣ ǽ", "B ß Ɓ Ƀ Β", "b ƀ Ƃ ƃ Ƅ ƅ", "C Ç Ć Ĉ Ċ Č", _
         "c ç ć ĉ ċ č", "D Ď Đ Ɖ Ɗ", "d ď đ Ƌ ƌ ȡ", "E È É Ê Ë Ē Ĕ Ė Ę Ě", "e è é ê ë", "F Ƒ", "f ƒ", "G Ĝ Ğ Ġ Ģ", "g ĝ ğ ġ ģ", "H Ĥ Ħ", "h ĥ ħ", "I Ì Í Î Ï", _
-        "i ì í î ï", "J Ĵ", "j ĵ", "K Ķ ĸ Ǩ", "k ķ ǩ", "L Ĺ Ļ Ľ Ŀ Ł", "l ĺ ļ ľ ŀł", "N Ñ Ń Ņ Ň Ŋ", "n ñ ń ņ ň ŉ ŋ", "O Ò Ó Ô Õ Ö Ō Ŏ Ő Ø", "o ò ó ô õ ö ō ŏ ő ø", "OE Œ", _
+        "i ì í î ï", "J Ĵ", "j ĵ", "K Ķ ĸ Ǩ", "k ķ ǩ", "L Ĺ Ļ Ľ Ŀ Ł", "l ĺ ļ ľ ŀ ł", "N Ñ Ń Ņ Ň Ŋ", "n ñ ń ņ ň ŉ ŋ", "O Ò Ó Ô Õ Ö Ō Ŏ Ő Ø", "o ò ó ô õ ö ō ŏ ő ø", "OE Œ", _
         "oe œ", "R Ŕ Ŗ Ř Ȑ Ȓ", "r ŕ ŗ ř ř ȑ ȓ", "S Ś Ŝ Ş Š Ș", "s ś ŝ ş š ș", "T Ţ Ť Ŧ Ƭ Ʈ Ț", "t ţ ť ŧ ƫ ƭ ț", "U Ù Ú Û Ü Ũ Ū Ŭ Ů Ű Ų Ư", "u ù ú û ü ũ ū ŭ ů ű ų ư", _
         "W Ŵ", "w ŵ", "Y Ŷ Ÿ Ƴ", "y ŷ ƴ", "Z Ź Ż Ž Ƶ", "z ź ż ž ƶ"}
 

@@ -141,7 +141,9 @@ Partial Public Class Form1
                                                 Me.DataGridView1.Rows(k).Cells(2).Value = tempFilename
                                                 Me.DataGridView1.Rows(k).Cells(1).Value = "*"
                                                 n += 1
-
+                                            Else
+                                                ' Unchanged, the cell still holds the full name.
+                                                fClash = True
                                             End If
                                         Else
                                             ' With no match the cell still holds the full name
@@ -600,7 +602,7 @@ Partial Public Class Form1
                                     ' 1 with counter "03" and Settings.CheckBox5 gives "03 song".
                                     If Me.NumericUpDown6.Value > 0 Then
                                         If Settings.CheckBox5.Checked = True Then
-                                            p1 = p1 & s & CStr((oldFn + Convert.ToDouble(Me.NumericUpDown5.Value) - 1)) & " "
+                                            p1 = s & p1 & CStr((oldFn + Convert.ToDouble(Me.NumericUpDown5.Value) - 1)) & " "
                                         Else
                                             p1 = p1 & CStr((oldFn + Convert.ToDouble(Me.NumericUpDown5.Value) - 1))
                                         End If

@@ -46,6 +46,26 @@ Module Ui
     End Function
 
     ''' <summary>
+    ''' Makes these files in the folder and starts Form1 with them, with no confirmations.
+    ''' </summary>
+    Public Function StartWithFiles(ByVal sFolder As String, ByVal ParamArray sNames() As String) As Form1
+        For Each sName As String In sNames
+            File.WriteAllText(sFolder & sName, "")
+        Next
+        Dim oForm As Form1 = StartForm1(sNames.Select(Function(s) sFolder & s).ToArray())
+        MyProject.Forms.Settings.CheckBox7.Checked = False
+        Return oForm
+    End Function
+
+    ''' <summary>
+    ''' Writes a settings file with these lines where the program looks for it.
+    ''' </summary>
+    Public Sub WriteSettings(ByVal sFolder As String, ByVal ParamArray sLines() As String)
+        Directory.CreateDirectory(sFolder & "FFR Plus")
+        File.WriteAllLines(sFolder & "FFR Plus\FastFileRenamerPlus.ini", {"[settings]"}.Concat(sLines))
+    End Sub
+
+    ''' <summary>
     ''' A new empty folder, with Windows path separators as the program uses them.
     ''' </summary>
     Public Function NewFolder() As String

@@ -1,0 +1,180 @@
+Imports WindowsApplication1.My
+
+Public Class RenameTests
+    Private Function Names(ByVal oForm As Form1) As String()
+        Return oForm.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(2).Value)).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' Simulates on the given tab, checks the names shown, renames and checks them on disk.
+    ''' </summary>
+    Private Sub SimulateAndRename(ByVal oForm As Form1, ByVal sFolder As String, ByVal ParamArray sExpected() As String)
+        oForm.Button3.PerformClick()
+        Assert.Equal(sExpected, Names(oForm))
+        oForm.Button5.PerformClick()
+        For Each sName As String In sExpected
+            Assert.True(File.Exists(sFolder & sName), sName)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ReplaceRenamesAndUndoRenameBringsTheNamesBack()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "a_1.txt", "b.txt")
+                   oForm.TextBox1.Text = "_"
+                   oForm.TextBox2.Text = "-"
+                   SimulateAndRename(oForm, sFolder, "a-1.txt", "b.txt")
+                   oForm.UndoRenameToolStripMenuItem.PerformClick()
+                   Assert.True(File.Exists(sFolder & "a_1.txt"))
+                   Assert.True(File.Exists(sFolder & "b.txt"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RemoveRenames()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "axb.txt")
+                   oForm.TabControl1.SelectedIndex = 1
+                   oForm.TextBox3.Text = "x"
+                   SimulateAndRename(oForm, sFolder, "ab.txt")
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub InsertRenames()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "a.txt")
+                   oForm.TabControl1.SelectedIndex = 2
+                   oForm.TextBox4.Text = "new "
+                   oForm.NumericUpDown1.Value = 1
+                   SimulateAndRename(oForm, sFolder, "new a.txt")
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CaseRenamesAndUndoSimulateTakesItBack()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "song.txt")
+                   oForm.TabControl1.SelectedIndex = 3
+                   oForm.RadioButton1.Checked = True
+                   oForm.Button3.PerformClick()
+                   Assert.Equal({"SONG.txt"}, Names(oForm))
+                   oForm.Button4.PerformClick()
+                   Assert.Equal({"song.txt"}, Names(oForm))
+                   SimulateAndRename(oForm, sFolder, "SONG.txt")
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ListTabRenamesFromTheList()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "a.txt", "b.txt")
+                   oForm.TabControl1.SelectedIndex = 6
+                   MyProject.Forms.List.TextBox1.Text = "one" & vbCrLf & "two"
+                   SimulateAndRename(oForm, sFolder, "one.txt", "two.txt")
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SortsByNameAndRenumbers()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "c.txt", "a.txt", "b.txt")
+                   oForm.ByFilenameToolStripMenuItem.PerformClick()
+                   Assert.Equal({"a.txt", "b.txt", "c.txt"}, Names(oForm))
+                   oForm.RenumberListToolStripMenuItem1.PerformClick()
+                   Assert.Equal({1, 2, 3}, oForm.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells(0).Value)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FilesFromAFolderGetTheirOwnDates()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   Directory.CreateDirectory(sFolder & "sub")
+                   File.WriteAllText(sFolder & "sub\a.txt", "")
+                   File.SetLastWriteTime(sFolder & "sub\a.txt", New DateTime(2020, 3, 4, 5, 6, 0))
+                   Ui.WriteSettings(sFolder, "EnableDragDropFilesInFolder=Checked")
+                   Dim oForm As Form1 = Ui.StartForm1(sFolder & "sub")
+                   Assert.Equal({"a.txt"}, Names(oForm))
+                   Assert.StartsWith("04/03/2020", CStr(oForm.DataGridView1.Rows(0).Cells(5).Value))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RegExThatChangesNothingKeepsTheExtensionOnce()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "a.txt")
+                   oForm.CheckBox4.Checked = True
+                   oForm.ComboBox5.Text = "a"
+                   oForm.ComboBox6.Text = "a"
+                   oForm.Button3.PerformClick()
+                   Assert.Equal({"a.txt"}, Names(oForm))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NumberInsertPutsTheSpaceBeforeTheZeros()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "alpha.txt")
+                   oForm.TabControl1.SelectedIndex = 2
+                   oForm.CheckBox3.Checked = True
+                   oForm.NumericUpDown2.Value = 2
+                   oForm.NumericUpDown6.Value = 3
+                   oForm.Button3.PerformClick()
+                   Assert.Equal({"al 001 pha.txt"}, Names(oForm))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FebruaryDatesAreReformatted()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "14 February 2025.txt")
+                   oForm.CheckBox1.Checked = True
+                   oForm.ComboBox7.Text = "dd Mmmm yyyy"
+                   oForm.ComboBox8.Text = "dd-mm-yyyy"
+                   oForm.Button3.PerformClick()
+                   Assert.Equal({"14-02-2025.txt"}, Names(oForm))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AccentsAreReplacedWithTheirLetters()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "àł.txt")
+                   oForm.CheckBox25.Checked = True
+                   oForm.Button3.PerformClick()
+                   Assert.Equal({"al.txt"}, Names(oForm))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UndoAfterEditingANameRestoresItAndKeepsTheDates()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   Ui.WriteSettings(sFolder, "EnableFilenameEdit=Checked")
+                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "a.txt")
+                   Dim sDate As String = CStr(oForm.DataGridView1.Rows(0).Cells(5).Value)
+                   oForm.Button14.PerformClick()
+                   ' Mono keeps the designer's read-only flag on the column, which .NET drops while
+                   ' the grid is read-only; cleared as .NET has it.
+                   oForm.DataGridView1.Columns(2).ReadOnly = False
+                   oForm.DataGridView1.CurrentCell = oForm.DataGridView1.Rows(0).Cells(2)
+                   GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oForm.DataGridView1, {New DataGridViewCellEventArgs(2, 0)})
+                   oForm.DataGridView1.EditingControl.Text = "b"
+                   oForm.DataGridView1.CurrentCell = oForm.DataGridView1.Rows(0).Cells(0)
+                   oForm.Button4.PerformClick()
+                   Assert.Equal({"a.txt"}, Names(oForm))
+                   Assert.Equal(sDate, CStr(oForm.DataGridView1.Rows(0).Cells(5).Value))
+               End Sub)
+    End Sub
+End Class
