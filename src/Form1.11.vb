@@ -110,18 +110,17 @@ Partial Public Class Form1
 
                         End If
 
+                        sFilename = DataGridView1.Rows.Item(i).Cells.Item(2).Value.ToString()
+                        sExtension = Mid(sFilename, InStrRev(sFilename, ".") + 1)
                         If My.Forms.SaveOptions.CheckBox5.Checked = True Then
-                            sSpaces = sSpaces & DataGridView1.Rows.Item(i).Cells.Item(2).Value.ToString()
+                            sSpaces = sSpaces & sFilename
 
                         Else
-
-                            sFilename = DataGridView1.Rows.Item(i).Cells.Item(2).Value.ToString()
 
                             ' The name is split at its last dot, so "01 Song.live.mp3" gives
                             ' prefix "01 Song.live" and extension "mp3". Every file name must
                             ' contain a dot, since otherwise the length passed to Mid here is -1
                             ' and Mid raises an error.
-                            sExtension = Mid(sFilename, InStrRev(sFilename, ".") + 1)
                             sPrefix = Mid(sFilename, 1, InStrRev(sFilename, ".") - 1)
 
                             sSpaces = sSpaces & sPrefix
@@ -158,12 +157,12 @@ Partial Public Class Form1
                 If My.Forms.SaveOptions.CheckBox2.Checked = True Then 'Header row check
                     sSpaces = ""
                     If My.Forms.SaveOptions.CheckBox3.Checked = True Then
-                        sSpaces = sSpaces & DataGridView1.Columns.Item(0).HeaderText.ToString
+                        sSpaces = sSpaces & DataGridView1.Columns.Item(0).HeaderText.ToString & sString
                     End If
                     If My.Forms.SaveOptions.CheckBox4.Checked = True Then
-                        sSpaces = sSpaces & sString & DataGridView1.Columns.Item(3).HeaderText.ToString()
+                        sSpaces = sSpaces & DataGridView1.Columns.Item(3).HeaderText.ToString() & sString
                     End If
-                    sSpaces = sSpaces & sString & DataGridView1.Columns.Item(2).HeaderText.ToString() 'Not needed as column is always shown
+                    sSpaces = sSpaces & DataGridView1.Columns.Item(2).HeaderText.ToString() 'Not needed as column is always shown
                     ' The "Ext" header column appears only when the extension is written as a
                     ' field of its own, matching the rows below.
                     If My.Forms.SaveOptions.CheckBox5.Checked = True And My.Forms.SaveOptions.CheckBox6.Checked = True Then

@@ -482,7 +482,8 @@ Partial Public Class Form1
                             dCreationDate2 = CDate(DataGridView1.Rows(nCount).Cells(4).Value)
                             dModifyDate2 = CDate(DataGridView1.Rows(nCount).Cells(5).Value)
                         End If
-                        If dCreationDate1 <> dCreationDate2 Or dModifyDate1 <> dModifyDate2 Or CheckBox20.Checked Then
+                        ' With rows selected only they are changed, as the confirmation counts them.
+                        If (nSelectedRows = 0 Or DataGridView1.Rows(nCount).Selected) And (dCreationDate1 <> dCreationDate2 Or dModifyDate1 <> dModifyDate2 Or CheckBox20.Checked) Then
 
                             Try
                                 bReadOnly = False

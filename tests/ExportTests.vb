@@ -1,8 +1,13 @@
 Public Class ExportTests
-    Private Function Export(ByVal oForm As Form1, ByVal oFormat As Func(Of SaveOptions, RadioButton), ByVal sFile As String) As String()
+    ''' <summary>
+    ''' Chooses the format in Save Options, with the options set by the job if given, and saves
+    ''' the list to the file.
+    ''' </summary>
+    Private Function Export(ByVal oForm As Form1, ByVal oFormat As Func(Of SaveOptions, RadioButton), ByVal sFile As String, Optional ByVal job As Action(Of SaveOptions) = Nothing) As String()
         Dialogs.WhenModal(Sub(oDialog)
                               Dim oOptions As SaveOptions = DirectCast(oDialog, SaveOptions)
                               oFormat(oOptions).PerformClick()
+                              If job IsNot Nothing Then job(oOptions)
                               oOptions.OK_Button.PerformClick()
                           End Sub)
         oForm.SaveOptionsToolStripMenuItem.PerformClick()
@@ -20,9 +25,22 @@ Public Class ExportTests
                    Next
                    Dim oForm As Form1 = Ui.StartForm1(sFolder & "a.txt", sFolder & "b.txt", sFolder & "c.txt")
                    Assert.Equal({"Plain Text File List", "", "  Filename", "a.txt", "b.txt", "c.txt"}, Export(oForm, Function(o) o.RadioButton1, sFolder & "list.txt"))
-                   Dim sCsv() As String = Export(oForm, Function(o) o.RadioButton2, sFolder & "list.csv")
-                   Assert.Equal({"CSV File List", "", sFolder & ",a,txt", sFolder & ",b,txt", sFolder & ",c,txt"}, sCsv.Take(2).Concat(sCsv.Skip(3)))
+                   Assert.Equal({"CSV File List", "", "Path,Filename,Ext", sFolder & ",a,txt", sFolder & ",b,txt", sFolder & ",c,txt"}, Export(oForm, Function(o) o.RadioButton2, sFolder & "list.csv"))
                    Assert.Equal({"<table>", "<tr><td>No</td><td>Filename</td><td>Length</td></tr>", "<tr><td>01</td><td>a</td></tr>", "<tr><td>02</td><td>b</td></tr>", "<tr><td>03</td><td>c</td></tr>", "</table>"}, Export(oForm, Function(o) o.RadioButton3, sFolder & "list.htm"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TextExportWithExtensionListsMp3Lengths()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   File.WriteAllBytes(sFolder & "song.mp3", Mp3.Audio(77))
+                   Dim oForm As Form1 = Ui.StartForm1(sFolder & "song.mp3")
+                   Dim sText() As String = Export(oForm, Function(o) o.RadioButton1, sFolder & "list.txt", Sub(o)
+                                                                                                       o.CheckBox4.Checked = True
+                                                                                                       o.CheckBox8.Checked = True
+                                                                                                   End Sub)
+                   Assert.Equal(sFolder & "song.mp3  00:02", sText.Last())
                End Sub)
     End Sub
 End Class

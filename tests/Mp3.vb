@@ -4,11 +4,12 @@
 ''' </summary>
 Module Mp3
     ''' <summary>
-    ''' Twelve 417-byte frames at 128 kbit/s and 44.1 kHz, each a header and silence.
+    ''' 417-byte frames at 128 kbit/s and 44.1 kHz, each a header and silence; 77 frames last two
+    ''' seconds.
     ''' </summary>
-    Public Function Audio() As Byte()
+    Public Function Audio(Optional ByVal nFrames As Integer = 12) As Byte()
         Dim oAudio As New List(Of Byte)
-        For i As Integer = 1 To 12
+        For i As Integer = 1 To nFrames
             oAudio.AddRange({&HFF, &HFB, &H90, &H64})
             oAudio.AddRange(New Byte(412) {})
         Next

@@ -1,0 +1,29 @@
+Public Class AttributeTests
+    <Fact>
+    Public Sub SaveAttributesChangesTheSelectedFilesOrAll()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "a.txt", "b.txt", "c.txt")
+                   Dim dOld As DateTime = File.GetLastWriteTime(sFolder & "c.txt")
+                   oForm.TabControl1.SelectedIndex = 5
+                   oForm.CheckBox17.Checked = True
+                   oForm.DateTimePicker1.Value = New DateTime(2021, 1, 2, 3, 4, 0)
+                   oForm.CheckBox20.Checked = True
+                   oForm.CheckBox21.Checked = True
+                   oForm.CheckBox29.Checked = True
+                   oForm.DataGridView1.Rows(0).Selected = True
+                   oForm.DataGridView1.Rows(1).Selected = True
+                   oForm.Button5.PerformClick()
+                   For Each sName As String In {"a.txt", "b.txt"}
+                       Assert.Equal(New DateTime(2021, 1, 2, 3, 4, 0), File.GetLastWriteTime(sFolder & sName))
+                       Assert.True(File.GetAttributes(sFolder & sName).HasFlag(FileAttributes.ReadOnly))
+                   Next
+                   Assert.Equal(dOld, File.GetLastWriteTime(sFolder & "c.txt"))
+                   Assert.False(File.GetAttributes(sFolder & "c.txt").HasFlag(FileAttributes.ReadOnly))
+
+                   oForm.DataGridView1.ClearSelection()
+                   oForm.Button5.PerformClick()
+                   Assert.Equal(New DateTime(2021, 1, 2, 3, 4, 0), File.GetLastWriteTime(sFolder & "c.txt"))
+               End Sub)
+    End Sub
+End Class
