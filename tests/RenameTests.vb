@@ -106,55 +106,51 @@ Public Class RenameTests
                End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Starts Form1 with one file, lets the job set up the tab, simulates and returns the names shown.
+    ''' </summary>
+    Private Function Simulated(ByVal sName As String, ByVal job As Action(Of Form1)) As String()
+        Dim sNames() As String = Nothing
+        Ui.Run(Sub()
+                   Dim oForm As Form1 = Ui.StartWithFiles(Ui.NewFolder(), sName)
+                   job(oForm)
+                   oForm.Button3.PerformClick()
+                   sNames = Names(oForm)
+               End Sub)
+        Return sNames
+    End Function
+
     <Fact>
     Public Sub RegExThatChangesNothingKeepsTheExtensionOnce()
-        Ui.Run(Sub()
-                   Dim sFolder As String = Ui.NewFolder()
-                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "a.txt")
-                   oForm.CheckBox4.Checked = True
-                   oForm.ComboBox5.Text = "a"
-                   oForm.ComboBox6.Text = "a"
-                   oForm.Button3.PerformClick()
-                   Assert.Equal({"a.txt"}, Names(oForm))
-               End Sub)
+        Assert.Equal({"a.txt"}, Simulated("a.txt", Sub(oForm)
+                                                      oForm.CheckBox4.Checked = True
+                                                      oForm.ComboBox5.Text = "a"
+                                                      oForm.ComboBox6.Text = "a"
+                                                  End Sub))
     End Sub
 
     <Fact>
     Public Sub NumberInsertPutsTheSpaceBeforeTheZeros()
-        Ui.Run(Sub()
-                   Dim sFolder As String = Ui.NewFolder()
-                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "alpha.txt")
-                   oForm.TabControl1.SelectedIndex = 2
-                   oForm.CheckBox3.Checked = True
-                   oForm.NumericUpDown2.Value = 2
-                   oForm.NumericUpDown6.Value = 3
-                   oForm.Button3.PerformClick()
-                   Assert.Equal({"al 001 pha.txt"}, Names(oForm))
-               End Sub)
+        Assert.Equal({"al 001 pha.txt"}, Simulated("alpha.txt", Sub(oForm)
+                                                                   oForm.TabControl1.SelectedIndex = 2
+                                                                   oForm.CheckBox3.Checked = True
+                                                                   oForm.NumericUpDown2.Value = 2
+                                                                   oForm.NumericUpDown6.Value = 3
+                                                               End Sub))
     End Sub
 
     <Fact>
     Public Sub FebruaryDatesAreReformatted()
-        Ui.Run(Sub()
-                   Dim sFolder As String = Ui.NewFolder()
-                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "14 February 2025.txt")
-                   oForm.CheckBox1.Checked = True
-                   oForm.ComboBox7.Text = "dd Mmmm yyyy"
-                   oForm.ComboBox8.Text = "dd-mm-yyyy"
-                   oForm.Button3.PerformClick()
-                   Assert.Equal({"14-02-2025.txt"}, Names(oForm))
-               End Sub)
+        Assert.Equal({"14-02-2025.txt"}, Simulated("14 February 2025.txt", Sub(oForm)
+                                                                              oForm.CheckBox1.Checked = True
+                                                                              oForm.ComboBox7.Text = "dd Mmmm yyyy"
+                                                                              oForm.ComboBox8.Text = "dd-mm-yyyy"
+                                                                          End Sub))
     End Sub
 
     <Fact>
     Public Sub AccentsAreReplacedWithTheirLetters()
-        Ui.Run(Sub()
-                   Dim sFolder As String = Ui.NewFolder()
-                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "àł.txt")
-                   oForm.CheckBox25.Checked = True
-                   oForm.Button3.PerformClick()
-                   Assert.Equal({"al.txt"}, Names(oForm))
-               End Sub)
+        Assert.Equal({"al.txt"}, Simulated("àł.txt", Sub(oForm) oForm.CheckBox25.Checked = True))
     End Sub
 
     <Fact>
