@@ -20,10 +20,7 @@ Public Class ExportTests
     Public Sub SaveToFileWritesTextCsvAndHtml()
         Ui.Run(Sub()
                    Dim sFolder As String = Ui.NewFolder()
-                   For Each sName As String In {"a.txt", "b.txt", "c.txt"}
-                       File.WriteAllText(sFolder & sName, "")
-                   Next
-                   Dim oForm As Form1 = Ui.StartForm1(sFolder & "a.txt", sFolder & "b.txt", sFolder & "c.txt")
+                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "a.txt", "b.txt", "c.txt")
                    Assert.Equal({"Plain Text File List", "", "  Filename", "a.txt", "b.txt", "c.txt"}, Export(oForm, Function(o) o.RadioButton1, sFolder & "list.txt"))
                    Assert.Equal({"CSV File List", "", "Path,Filename,Ext", sFolder & ",a,txt", sFolder & ",b,txt", sFolder & ",c,txt"}, Export(oForm, Function(o) o.RadioButton2, sFolder & "list.csv"))
                    Assert.Equal({"<table>", "<tr><td>No</td><td>Filename</td><td>Length</td></tr>", "<tr><td>01</td><td>a</td></tr>", "<tr><td>02</td><td>b</td></tr>", "<tr><td>03</td><td>c</td></tr>", "</table>"}, Export(oForm, Function(o) o.RadioButton3, sFolder & "list.htm"))
