@@ -466,7 +466,10 @@ Partial Public Class Form1
 
         Dim x As Integer
 
-        If nSimIndex < nUndoMax Then
+        ' Only an edit started by a double-click on a name is tracked; any other is refused.
+        If bEditingFilename = False Then
+            e.Cancel = True
+        ElseIf nSimIndex < nUndoMax Then
 
             ' ReDim Preserve can only resize the last dimension, so the first must stay nMax. Each
             ' snapshot row holds one name per grid row.
@@ -532,7 +535,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub CellValidated(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellValidated
+    Private Sub CellValidated(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
 
         If bEditingFilename = True Then
 

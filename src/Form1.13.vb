@@ -184,6 +184,7 @@ Partial Public Class Form1
                 bEditOn = False
             Else
                 DataGridView1.ReadOnly = False
+                Column3.ReadOnly = False ' the name column, read-only in the designer
                 ' With EditProgrammatically, a click alone does not start editing a cell. Editing
                 ' only begins when code starts it.
                 DataGridView1.EditMode = DataGridViewEditMode.EditProgrammatically

@@ -148,7 +148,7 @@ Partial Public Class Form1
 
         'Paste all selected Files or Folders
         For Each value In CType(e.Data.GetData(DataFormats.FileDrop), String())
-            path = value
+            path = Replace(value, "/", "\") ' Mono drops the paths with "/"
 
             ' Folders are expanded into their files only when CheckBox8 is checked. Otherwise a
             ' folder becomes a single row, named by its last path segment. GetAttributes throws if
@@ -156,7 +156,7 @@ Partial Public Class Form1
             If (System.IO.File.GetAttributes(path) And FileAttributes.Directory) = FileAttributes.Directory And CheckBox8.Checked = True Then
 
                 For Each file In My.Computer.FileSystem.GetFiles(value, SearchLocation, "*.*")
-                    filename = file
+                    filename = Replace(file, "/", "\")
 
                     DataGridView1.Rows.Add()
                     LargestIndex = DataGridView1.Rows.Count - 1
@@ -405,6 +405,7 @@ Partial Public Class Form1
 
         'Paste all selected files
         For Each filename In OpenFileDialog1.FileNames()
+            filename = Replace(filename, "/", "\") ' Mono's dialog returns the paths with "/"
             DataGridView1.Rows.Add()
             LargestIndex = DataGridView1.Rows.Count - 1
             DataGridView1.Rows.Item(LargestIndex).Cells(0).Value = LargestIndex + 1

@@ -8,7 +8,8 @@ Partial Public Class Form1
     Private Sub SortDateAscending()
         If DataGridView1.Rows.Count > 0 Then
             If nSimIndex = 0 Then
-                DataGridView1.Sort(Column5, System.ComponentModel.ListSortDirection.Ascending)
+                ' The date cells hold text, so the rows are compared by the dates it reads as.
+                DataGridView1.Sort(System.Collections.Generic.Comparer(Of DataGridViewRow).Create(Function(a, b) Date.Compare(CDate(a.Cells(4).Value), CDate(b.Cells(4).Value))))
                 ' Column indices 0 to 5 match Column1, Column3, Column4, Column5 and Column6 in
                 ' order, so Column5 is index 4. The sorted column gets the arrow and every other
                 ' header is reset, so only one glyph shows.
@@ -37,7 +38,7 @@ Partial Public Class Form1
     Private Sub SortDate2Ascending()
         If DataGridView1.Rows.Count > 0 Then
             If nSimIndex = 0 Then
-                DataGridView1.Sort(Column6, System.ComponentModel.ListSortDirection.Ascending)
+                DataGridView1.Sort(System.Collections.Generic.Comparer(Of DataGridViewRow).Create(Function(a, b) Date.Compare(CDate(a.Cells(5).Value), CDate(b.Cells(5).Value))))
                 DataGridView1.Columns(5).HeaderCell.SortGlyphDirection = SortOrder.Ascending
                 DataGridView1.Columns(0).HeaderCell.SortGlyphDirection = SortOrder.None
                 DataGridView1.Columns(1).HeaderCell.SortGlyphDirection = SortOrder.None
@@ -131,7 +132,7 @@ Partial Public Class Form1
     Private Sub SortDateDescending()
         If DataGridView1.Rows.Count > 0 Then
             If nSimIndex = 0 Then
-                DataGridView1.Sort(Column5, System.ComponentModel.ListSortDirection.Descending)
+                DataGridView1.Sort(System.Collections.Generic.Comparer(Of DataGridViewRow).Create(Function(a, b) Date.Compare(CDate(b.Cells(4).Value), CDate(a.Cells(4).Value))))
                 DataGridView1.Columns(4).HeaderCell.SortGlyphDirection = SortOrder.Descending
                 DataGridView1.Columns(0).HeaderCell.SortGlyphDirection = SortOrder.None
                 DataGridView1.Columns(1).HeaderCell.SortGlyphDirection = SortOrder.None
@@ -152,7 +153,7 @@ Partial Public Class Form1
     Private Sub SortDate2Descending()
         If DataGridView1.Rows.Count > 0 Then
             If nSimIndex = 0 Then
-                DataGridView1.Sort(Column6, System.ComponentModel.ListSortDirection.Descending)
+                DataGridView1.Sort(System.Collections.Generic.Comparer(Of DataGridViewRow).Create(Function(a, b) Date.Compare(CDate(b.Cells(5).Value), CDate(a.Cells(5).Value))))
                 DataGridView1.Columns(5).HeaderCell.SortGlyphDirection = SortOrder.Descending
                 DataGridView1.Columns(0).HeaderCell.SortGlyphDirection = SortOrder.None
                 DataGridView1.Columns(1).HeaderCell.SortGlyphDirection = SortOrder.None

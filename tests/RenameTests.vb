@@ -153,6 +153,37 @@ Public Class RenameTests
         Assert.Equal({"al.txt"}, Simulated("àł.txt", Sub(oForm) oForm.CheckBox25.Checked = True))
     End Sub
 
+    ''' <summary>
+    ''' Turns editing on with the Edit button, double-clicks the first name, types the new name
+    ''' and moves to another cell.
+    ''' </summary>
+    Private Sub EditFirstName(ByVal oForm As Form1, ByVal sName As String)
+        oForm.Button14.PerformClick()
+        oForm.DataGridView1.CurrentCell = oForm.DataGridView1.Rows(0).Cells(2)
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oForm.DataGridView1, {New DataGridViewCellEventArgs(2, 0)})
+        oForm.DataGridView1.EditingControl.Text = sName
+        oForm.DataGridView1.CurrentCell = oForm.DataGridView1.Rows(0).Cells(0)
+    End Sub
+
+    <Fact>
+    Public Sub EditingANameInTheGridRenamesItAndUndoRenameBringsItBack()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   Ui.WriteSettings(sFolder, "EnableFilenameEdit=Checked")
+                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "alpha.txt")
+                   EditFirstName(oForm, "omega")
+                   Assert.Equal({"omega.txt"}, Names(oForm))
+                   Assert.Equal("*", oForm.DataGridView1.Rows(0).Cells(1).Value)
+                   ' An edit that a double-click did not start is refused.
+                   oForm.DataGridView1.CurrentCell = oForm.DataGridView1.Rows(0).Cells(2)
+                   Assert.False(oForm.DataGridView1.BeginEdit(False))
+                   oForm.Button5.PerformClick()
+                   Assert.True(File.Exists(sFolder & "omega.txt"))
+                   oForm.UndoRenameToolStripMenuItem.PerformClick()
+                   Assert.True(File.Exists(sFolder & "alpha.txt"))
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub UndoAfterEditingANameRestoresItAndKeepsTheDates()
         Ui.Run(Sub()
@@ -160,17 +191,58 @@ Public Class RenameTests
                    Ui.WriteSettings(sFolder, "EnableFilenameEdit=Checked")
                    Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "a.txt")
                    Dim sDate As String = CStr(oForm.DataGridView1.Rows(0).Cells(5).Value)
-                   oForm.Button14.PerformClick()
-                   ' Mono keeps the designer's read-only flag on the column, which .NET drops while
-                   ' the grid is read-only; cleared as .NET has it.
-                   oForm.DataGridView1.Columns(2).ReadOnly = False
-                   oForm.DataGridView1.CurrentCell = oForm.DataGridView1.Rows(0).Cells(2)
-                   GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oForm.DataGridView1, {New DataGridViewCellEventArgs(2, 0)})
-                   oForm.DataGridView1.EditingControl.Text = "b"
-                   oForm.DataGridView1.CurrentCell = oForm.DataGridView1.Rows(0).Cells(0)
+                   EditFirstName(oForm, "b")
                    oForm.Button4.PerformClick()
                    Assert.Equal({"a.txt"}, Names(oForm))
                    Assert.Equal(sDate, CStr(oForm.DataGridView1.Rows(0).Cells(5).Value))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AddFilesTakesTheNameAndPathFromTheDialog()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   File.WriteAllText(sFolder & "d.txt", "")
+                   Dim oForm As Form1 = Ui.StartForm1()
+                   Dialogs.ChooseFile(sFolder.Replace("\", "/") & "d.txt")
+                   oForm.AddFilesToolStripMenuItem.PerformClick()
+                   Assert.Equal({"d.txt"}, Names(oForm))
+                   Assert.Equal(sFolder, oForm.DataGridView1.Rows(0).Cells(3).Value)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DroppedFilesAndFoldersAreSplitIntoNameAndPath()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   Directory.CreateDirectory(sFolder & "sub")
+                   File.WriteAllText(sFolder & "sub\e.txt", "")
+                   Ui.WriteSettings(sFolder, "EnableDragDropFilesInFolder=Checked")
+                   File.WriteAllText(sFolder & "d.txt", "")
+                   Dim oForm As Form1 = Ui.StartForm1()
+                   Dim sDropped() As String = {sFolder & "d.txt", sFolder & "sub"}
+                   Dim oDrop As New DragEventArgs(New DataObject(DataFormats.FileDrop, sDropped.Select(Function(s) s.Replace("\", "/")).ToArray()), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
+                   GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oForm.DataGridView1, {oDrop})
+                   Assert.Equal({"d.txt", "e.txt"}, Names(oForm))
+                   Assert.Equal({sFolder, sFolder & "sub\"}, oForm.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(3).Value)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SortsByModifyDateAsDates()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   Dim sNames() As String = {"a.txt", "b.txt", "c.txt"}
+                   Dim dDates() As DateTime = {New DateTime(2024, 3, 1), New DateTime(2024, 1, 5), New DateTime(2023, 12, 14)}
+                   For i As Integer = 0 To 2
+                       File.WriteAllText(sFolder & sNames(i), "")
+                       File.SetLastWriteTime(sFolder & sNames(i), dDates(i))
+                   Next
+                   Dim oForm As Form1 = Ui.StartForm1(sNames.Select(Function(s) sFolder & s).ToArray())
+                   oForm.ByLastSavedDateToolStripMenuItem.PerformClick()
+                   Assert.Equal({"c.txt", "b.txt", "a.txt"}, Names(oForm))
+                   oForm.ByLastSavedDateToolStripMenuItem1.PerformClick()
+                   Assert.Equal({"a.txt", "b.txt", "c.txt"}, Names(oForm))
                End Sub)
     End Sub
 End Class
