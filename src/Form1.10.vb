@@ -325,7 +325,7 @@ Partial Public Class Form1
         CheckBox3.Checked = False
         NumericUpDown2.Value = 0
         NumericUpDown5.Value = 1
-        NumericUpDown6.Value = 0
+        NumericUpDown6.Value = 1
         CheckBox7.Checked = False
         CheckBox28.Checked = False
         ComboBox1.Text = ""

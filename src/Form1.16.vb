@@ -387,8 +387,8 @@ Partial Public Class Form1
         GetDateParts = bMatch
     End Function
     ''' <summary>
-    ''' Returns True only when the nLength characters at nPos lie inside sString and IsNumeric
-    ''' accepts them.
+    ''' Returns True only when the nLength characters at nPos lie inside sString and are all
+    ''' digits.
     ''' </summary>
     Private Function CheckDateNum(ByVal sString As String, ByVal nPos As Integer, ByVal nLength As Integer, ByVal sTemplate As String) As Boolean
         CheckDateNum = True
@@ -396,7 +396,7 @@ Partial Public Class Form1
         ' nPos + nLength - 1 is the position of the slice's last character. "2024" at position 7
         ' in a 10-character name ends at 10, which fits.
         If nPos + nLength - 1 <= Len(sString) Then
-            If IsNumeric(Mid(sString, nPos, nLength)) Then
+            If Mid(sString, nPos, nLength) Like New String("#"c, nLength) Then
                 If nPos + nLength - 1 < Len(sString) Then
                     If sTemplate <> "d" And sTemplate <> "m" Then
                         If sTemplate = "d" Then

@@ -44,6 +44,7 @@ Partial Public Class Form1
         Label6.Text = ""
         UndoSimulateToolStripMenuItem.Enabled = False
         UndoRenameToolStripMenuItem.Enabled = False
+        Randomize() 'random numbers differ from one start to the next
         'renumber setup
         Settings.NumericUpDown1.Minimum = nMin
         Settings.NumericUpDown1.Maximum = nMax

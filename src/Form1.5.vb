@@ -1077,9 +1077,9 @@ Partial Public Class Form1
                         End If
 
                         ' Line k of the list goes to grid row k by position, whatever is selected.
-                        ' Rows past the end of the list keep the part that would have been
-                        ' replaced.
-                        If k < List.TextBox1.Lines.Length() Then
+                        ' Rows past the end of the list, or facing an empty line, keep the part
+                        ' that would have been replaced.
+                        If k < List.TextBox1.Lines.Length() AndAlso List.TextBox1.Lines(k) <> "" Then
                             working_Filename = List.TextBox1.Lines(k)
                         End If
 

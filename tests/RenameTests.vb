@@ -81,6 +81,19 @@ Public Class RenameTests
     End Sub
 
     <Fact>
+    Public Sub ListFromAFileKeepsTheNamesPastItsLastLine()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   File.WriteAllText(sFolder & "list.txt", "Solo" & vbCrLf)
+                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "a.txt", "b.txt", "c.txt")
+                   oForm.TabControl1.SelectedIndex = 6
+                   Dialogs.ChooseFile(sFolder & "list.txt")
+                   oForm.Button40.PerformClick()
+                   SimulateAndRename(oForm, sFolder, "Solo.txt", "b.txt", "c.txt")
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SortsByNameAndRenumbers()
         Ui.Run(Sub()
                    Dim sFolder As String = Ui.NewFolder()
@@ -146,6 +159,34 @@ Public Class RenameTests
                                                                               oForm.ComboBox7.Text = "dd Mmmm yyyy"
                                                                               oForm.ComboBox8.Text = "dd-mm-yyyy"
                                                                           End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub DatesAfterOtherWordsAreFound()
+        Assert.Equal({"Party 17-05-2024.txt"}, Simulated("Party 17 May 2024.txt", Sub(oForm)
+                                                                                     oForm.CheckBox1.Checked = True
+                                                                                     oForm.ComboBox7.Text = "dd Mmmm yyyy"
+                                                                                     oForm.ComboBox8.Text = "dd-mm-yyyy"
+                                                                                 End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub InsertResetPutsNumbersBackAtTheStart()
+        Assert.Equal({"1 alpha.txt"}, Simulated("alpha.txt", Sub(oForm)
+                                                               oForm.TabControl1.SelectedIndex = 2
+                                                               oForm.NumericUpDown6.Value = 3
+                                                               oForm.Button10.PerformClick()
+                                                               oForm.CheckBox3.Checked = True
+                                                           End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub RandomNumbersDifferFromOneStartToTheNext()
+        Dim job As Action(Of Form1) = Sub(oForm)
+                                          oForm.TabControl1.SelectedIndex = 2
+                                          oForm.CheckBox28.Checked = True
+                                      End Sub
+        Assert.NotEqual(Simulated("a.txt", job), Simulated("a.txt", job))
     End Sub
 
     <Fact>
