@@ -52,20 +52,19 @@ Partial Public Class Form1
                 Label25.Visible = False
             End If
         ElseIf sender.Text = "Copy All To Template" Then
-            ' Items 1 and 3 to 7 must each contain a colon. Only the text between the first and
-            ' second colon is copied, so any later colon cuts the value short. Item 2 is not
-            ' copied.
-            Dim sSplit As String() = ContextMenuStrip1.Items.Item(1).Text.Split(":")
+            ' Items 1 and 3 to 7 are copied, each as the value after its label (see
+            ' SplitTagMenuItem). Item 2 is not copied.
+            Dim sSplit As String() = SplitTagMenuItem(ContextMenuStrip1.Items.Item(1).Text)
             TextBox9.Text = sSplit(1)
-            sSplit = ContextMenuStrip1.Items.Item(3).Text.Split(":")
+            sSplit = SplitTagMenuItem(ContextMenuStrip1.Items.Item(3).Text)
             TextBox8.Text = sSplit(1)
-            sSplit = ContextMenuStrip1.Items.Item(4).Text.Split(":")
+            sSplit = SplitTagMenuItem(ContextMenuStrip1.Items.Item(4).Text)
             TextBox5.Text = sSplit(1)
-            sSplit = ContextMenuStrip1.Items.Item(5).Text.Split(":")
+            sSplit = SplitTagMenuItem(ContextMenuStrip1.Items.Item(5).Text)
             TextBox6.Text = sSplit(1)
-            sSplit = ContextMenuStrip1.Items.Item(6).Text.Split(":")
+            sSplit = SplitTagMenuItem(ContextMenuStrip1.Items.Item(6).Text)
             ComboBox4.Text = sSplit(1)
-            sSplit = ContextMenuStrip1.Items.Item(7).Text.Split(":")
+            sSplit = SplitTagMenuItem(ContextMenuStrip1.Items.Item(7).Text)
             TextBox7.Text = sSplit(1)
             If nNumPicsInTag > 0 Then
                 PictureBox1.Visible = True
@@ -91,7 +90,7 @@ Partial Public Class Form1
             End If
         Else
             'need to get the actual menu item which has been clicked
-            Dim sSplit As String() = sender.Text.ToString.Split(":")
+            Dim sSplit As String() = SplitTagMenuItem(sender.Text.ToString)
             ' The text before the first colon picks the field. A label that matches no case
             ' changes nothing.
             Select Case sSplit(0)
@@ -132,6 +131,15 @@ Partial Public Class Form1
 
         End If
     End Sub
+    ''' <summary>
+    ''' Splits a tag menu item's "Label: value" text into the label and the value after the first
+    ''' ": ". The "&lt;null&gt;" that marks an empty field gives an empty value.
+    ''' </summary>
+    Private Function SplitTagMenuItem(ByVal sText As String) As String()
+        Dim sSplit As String() = Split(sText, ": ", 2)
+        If sSplit(UBound(sSplit)) = "<null>" Then sSplit(UBound(sSplit)) = ""
+        Return sSplit
+    End Function
     ''' <summary>
     ''' Handles items from the filename menu. "Use…" and "Sho…" items are matched on their first
     ''' three characters. They copy the context row's data into the controls of the selected tab,

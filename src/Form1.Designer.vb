@@ -1583,7 +1583,7 @@ Partial Class Form1
         '
         'DateTimePicker2
         '
-        Me.DateTimePicker2.CustomFormat = "hh:mm:ss  ddd dd/MM/yyyy"
+        Me.DateTimePicker2.CustomFormat = "HH:mm:ss  ddd dd/MM/yyyy"
         Me.DateTimePicker2.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DateTimePicker2.Location = New System.Drawing.Point(146, 44)
         Me.DateTimePicker2.Name = "DateTimePicker2"
@@ -1593,7 +1593,7 @@ Partial Class Form1
         '
         'DateTimePicker1
         '
-        Me.DateTimePicker1.CustomFormat = "hh:mm:ss  ddd dd/MM/yyyy"
+        Me.DateTimePicker1.CustomFormat = "HH:mm:ss  ddd dd/MM/yyyy"
         Me.DateTimePicker1.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DateTimePicker1.Location = New System.Drawing.Point(146, 15)
         Me.DateTimePicker1.Name = "DateTimePicker1"

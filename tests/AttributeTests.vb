@@ -7,7 +7,8 @@ Public Class AttributeTests
                    Dim dOld As DateTime = File.GetLastWriteTime(sFolder & "c.txt")
                    oForm.TabControl1.SelectedIndex = 5
                    oForm.CheckBox17.Checked = True
-                   oForm.DateTimePicker1.Value = New DateTime(2021, 1, 2, 3, 4, 0)
+                   oForm.DateTimePicker1.Value = New DateTime(2021, 1, 2, 15, 4, 0)
+                   Assert.StartsWith("15:04:00", oForm.DateTimePicker1.Text)
                    oForm.CheckBox20.Checked = True
                    oForm.CheckBox21.Checked = True
                    oForm.CheckBox29.Checked = True
@@ -15,7 +16,7 @@ Public Class AttributeTests
                    oForm.DataGridView1.Rows(1).Selected = True
                    oForm.Button5.PerformClick()
                    For Each sName As String In {"a.txt", "b.txt"}
-                       Assert.Equal(New DateTime(2021, 1, 2, 3, 4, 0), File.GetLastWriteTime(sFolder & sName))
+                       Assert.Equal(New DateTime(2021, 1, 2, 15, 4, 0), File.GetLastWriteTime(sFolder & sName))
                        Assert.True(File.GetAttributes(sFolder & sName).HasFlag(FileAttributes.ReadOnly))
                    Next
                    Assert.Equal(dOld, File.GetLastWriteTime(sFolder & "c.txt"))
@@ -23,7 +24,7 @@ Public Class AttributeTests
 
                    oForm.DataGridView1.ClearSelection()
                    oForm.Button5.PerformClick()
-                   Assert.Equal(New DateTime(2021, 1, 2, 3, 4, 0), File.GetLastWriteTime(sFolder & "c.txt"))
+                   Assert.Equal(New DateTime(2021, 1, 2, 15, 4, 0), File.GetLastWriteTime(sFolder & "c.txt"))
                End Sub)
     End Sub
 End Class

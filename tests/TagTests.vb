@@ -45,6 +45,23 @@ Public Class TagTests
     End Sub
 
     <Fact>
+    Public Sub TagDetailsCopyTheValuesToTheTemplate()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   File.WriteAllBytes(sFolder & "one.mp3", Mp3.V2Tag(3, "TIT2", "Title", "TALB", "Album A", "TYER", "2001").Concat(Mp3.Audio()).ToArray())
+                   Dim oForm As Form1 = StartOnTagTab(sFolder & "one.mp3")
+                   oForm.ComboBox4.Text = "Rock"
+                   GetType(DataGridView).GetMethod("OnCellMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oForm.DataGridView1, {New DataGridViewCellMouseEventArgs(2, 0, 5, 5, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))})
+                   oForm.ContextMenuStrip2.Items(0).PerformClick()
+                   oForm.ContextMenuStrip1.Items(10).PerformClick()
+                   Assert.Equal({"Album A", "2001", ""}, {oForm.TextBox5.Text, oForm.TextBox6.Text, oForm.ComboBox4.Text})
+                   oForm.TextBox5.Text = ""
+                   oForm.ContextMenuStrip1.Items(4).PerformClick()
+                   Assert.Equal("Album A", oForm.TextBox5.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub RemovesV1AndV2TagsDownToTheAudio()
         Ui.Run(Sub()
                    Dim sFolder As String = Ui.NewFolder()
