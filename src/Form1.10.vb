@@ -92,6 +92,15 @@ Partial Public Class Form1
                 myStreamWriter.WriteLine("ButtonRepeat=" & Settings.CheckBox56.CheckState.ToString)
                 myStreamWriter.WriteLine("ButtonRate=" & Settings.NumericUpDown6.Value.ToString)
                 myStreamWriter.WriteLine("ButtonDelay=" & Settings.NumericUpDown7.Value.ToString)
+                If Settings.RadioButton4.Checked = True Then
+                    myStreamWriter.WriteLine("DisplayRowsSetting=First")
+                ElseIf Settings.RadioButton5.Checked = True Then
+                    myStreamWriter.WriteLine("DisplayRowsSetting=Middle")
+                ElseIf Settings.RadioButton6.Checked = True Then
+                    myStreamWriter.WriteLine("DisplayRowsSetting=Last")
+                Else
+                    myStreamWriter.WriteLine("DisplayRowsSetting=Nothing")
+                End If
                 myStreamWriter.WriteLine("Separator=" & Settings.TextBox9.Text)
                 myStreamWriter.WriteLine("Whitespace=" & Settings.TextBox17.Text)
                 myStreamWriter.WriteLine("DateSeparator=" & Settings.TextBox18.Text)
@@ -252,12 +261,11 @@ Partial Public Class Form1
                         My.Computer.FileSystem.DeleteDirectory(sLocal & "\FFR Plus\", FileIO.DeleteDirectoryOption.DeleteAllContents) 'delete directory and all contents.
                     End If
                 End If
-                ' The settings file in the working folder survives only when sFolder is exactly
-                ' ".\" and no custom folder is chosen. Any other sAppPath text means it is
-                ' deleted, even if it names the same folder.
-                If sFolder <> ".\" Or Settings.RadioButton3.Checked Then 'see if the new setting has changed and is different to previous one - not want to delete new ini files if custom folder is same as main folder
-                    If My.Computer.FileSystem.FileExists(".\" & sIniFileName) = True Then
-                        My.Computer.FileSystem.DeleteFile(".\" & sIniFileName)
+                ' The settings file in the program folder survives only when it is the one just
+                ' saved: sFolder is sAppPath and no custom folder is chosen.
+                If sFolder <> sAppPath Or Settings.RadioButton3.Checked Then 'see if the new setting has changed and is different to previous one - not want to delete new ini files if custom folder is same as main folder
+                    If My.Computer.FileSystem.FileExists(sAppPath & sIniFileName) = True Then
+                        My.Computer.FileSystem.DeleteFile(sAppPath & sIniFileName)
                     End If
                 End If
             Catch err As Exception

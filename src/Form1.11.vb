@@ -29,6 +29,7 @@ Partial Public Class Form1
         Dim sFilename As String = ""
         Dim sPrefix As String = ""
         Dim sExtension As String = ""
+        Dim nDot As Integer
 
         ' The delimiter is used only by the CSV branch.
         Dim sString As String = My.Forms.SaveOptions.TextBox2.Text 'The delimeter selected
@@ -111,17 +112,17 @@ Partial Public Class Form1
                         End If
 
                         sFilename = DataGridView1.Rows.Item(i).Cells.Item(2).Value.ToString()
-                        sExtension = Mid(sFilename, InStrRev(sFilename, ".") + 1)
+                        nDot = InStrRev(sFilename, ".")
+                        If nDot = 0 Then nDot = Len(sFilename) + 1 ' a name without a dot is whole, with no extension
+                        sExtension = Mid(sFilename, nDot + 1)
                         If My.Forms.SaveOptions.CheckBox5.Checked = True Then
                             sSpaces = sSpaces & sFilename
 
                         Else
 
                             ' The name is split at its last dot, so "01 Song.live.mp3" gives
-                            ' prefix "01 Song.live" and extension "mp3". Every file name must
-                            ' contain a dot, since otherwise the length passed to Mid here is -1
-                            ' and Mid raises an error.
-                            sPrefix = Mid(sFilename, 1, InStrRev(sFilename, ".") - 1)
+                            ' prefix "01 Song.live" and extension "mp3".
+                            sPrefix = Mid(sFilename, 1, nDot - 1)
 
                             sSpaces = sSpaces & sPrefix
 
@@ -130,9 +131,7 @@ Partial Public Class Form1
                         ' The comparison is made in lower case, so "MP3" and "Mp3" also count as
                         ' MP3 files.
                         If My.Forms.SaveOptions.CheckBox8.Checked = True And StrConv(sExtension, VbStrConv.Lowercase) = "mp3" Then
-                            ' onedrive is set only when the folder column is exported, so
-                            ' otherwise the MP3 is looked up by its bare file name.
-                            oID3.Filename = onedrive & sFilename
+                            oID3.Filename = DataGridView1.Rows.Item(i).Cells.Item(3).Value.ToString & sFilename
                             oID3.GetId3()
 
                             nId3Length = CInt(oID3.GetLength)
@@ -190,10 +189,12 @@ Partial Public Class Form1
                         End If
 
                         sFilename = DataGridView1.Rows.Item(i).Cells.Item(2).Value.ToString
-                        sExtension = Mid(sFilename, InStrRev(sFilename, ".") + 1)
+                        nDot = InStrRev(sFilename, ".")
+                        If nDot = 0 Then nDot = Len(sFilename) + 1 ' a name without a dot is whole, with no extension
+                        sExtension = Mid(sFilename, nDot + 1)
                         ' sFilename keeps the full stem for rebuilding the MP3 path, while sPrefix
                         ' may still lose its track number below.
-                        sFilename = Mid(sFilename, 1, InStrRev(sFilename, ".") - 1)
+                        sFilename = Mid(sFilename, 1, nDot - 1)
                         sPrefix = sFilename
 
                         ' This is read even when the folder column is not exported, because the
@@ -219,7 +220,7 @@ Partial Public Class Form1
                             If My.Forms.SaveOptions.CheckBox6.Checked = True Then
                                 sSpaces = sSpaces & sPrefix & sString & sExtension
                             Else
-                                sSpaces = sSpaces & sPrefix & "." & sExtension
+                                sSpaces = sSpaces & sPrefix & If(sExtension = "", "", "." & sExtension)
                             End If
 
                         Else
@@ -295,8 +296,10 @@ Partial Public Class Form1
 
 
                         sFilename = DataGridView1.Rows.Item(i).Cells.Item(2).Value.ToString
-                        sExtension = Mid(sFilename, InStrRev(sFilename, ".") + 1)
-                        sFilename = Mid(sFilename, 1, InStrRev(sFilename, ".") - 1)
+                        nDot = InStrRev(sFilename, ".")
+                        If nDot = 0 Then nDot = Len(sFilename) + 1 ' a name without a dot is whole, with no extension
+                        sExtension = Mid(sFilename, nDot + 1)
+                        sFilename = Mid(sFilename, 1, nDot - 1)
                         sPrefix = sFilename
 
                         sPath = DataGridView1.Rows.Item(i).Cells.Item(3).Value
@@ -314,7 +317,7 @@ Partial Public Class Form1
                             If My.Forms.SaveOptions.CheckBox6.Checked = True Then
                                 sSpaces = sSpaces & "<td>" & sPrefix & "</td><td>" & sExtension & "</td>"
                             Else
-                                sSpaces = sSpaces & "<td>" & sPrefix & "." & sExtension & "</td>"
+                                sSpaces = sSpaces & "<td>" & sPrefix & If(sExtension = "", "", "." & sExtension) & "</td>"
                             End If
 
                         Else

@@ -499,16 +499,16 @@ Partial Public Class Form1
                                         Settings.NumericUpDown6.Value = nDefaultRate
                                     End If
                                 Case "DisplayRowsSetting"
-                                    'First   Middle  Last Timeline All
+                                    'First   Middle  Last  Nothing
                                     Select Case keyValue(1)
                                         Case "First"
                                             Settings.RadioButton4.Checked = True
-                                        Case "First"
-                                            Settings.RadioButton4.Checked = True
-                                        Case "First"
-                                            Settings.RadioButton4.Checked = True
-                                        Case "First"
-                                            Settings.RadioButton4.Checked = True
+                                        Case "Middle"
+                                            Settings.RadioButton5.Checked = True
+                                        Case "Last"
+                                            Settings.RadioButton6.Checked = True
+                                        Case "Nothing"
+                                            Settings.RadioButton7.Checked = True
                                     End Select
                                 Case "Separator"
                                     ' Every space in the stored separator is shown as

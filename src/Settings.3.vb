@@ -88,10 +88,11 @@ Partial Public Class Settings
 #Region " Double-Click ListBoxes "
 
     Private Sub ListBox1_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox1.MouseDoubleClick
-        ' Math.Floor(e.Y / ItemHeight) is the row under the pointer. An item is added only when
-        ' that row is past Count. For example, with ItemHeight 13 and 3 items, Y=52 is row 4 and
-        ' adds an item, while Y=40 is row 3 and does nothing.
-        If ListBox1.Items.Count < Math.Floor(e.Y / ListBox1.ItemHeight) Then
+        ' Math.Floor(e.Y / ItemHeight) + TopIndex is the row under the pointer, counted from the
+        ' top of the list however far it is scrolled. An item is added only when that row is past
+        ' Count. For example, with ItemHeight 13 and 3 items, Y=52 is row 4 and adds an item,
+        ' while Y=40 is row 3 and does nothing.
+        If ListBox1.Items.Count < Math.Floor(e.Y / ListBox1.ItemHeight) + ListBox1.TopIndex Then
             AddApostropheItem()
         End If
     End Sub
@@ -99,43 +100,43 @@ Partial Public Class Settings
     Private Sub ListBox2_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox2.MouseDoubleClick
         ' Double-clicking the selected row edits it. Clicking far enough below the last item
         ' starts a new entry with empty text.
-        If ListBox2.SelectedIndex = Math.Floor(e.Y / ListBox2.ItemHeight) Then
+        If ListBox2.SelectedIndex = Math.Floor(e.Y / ListBox2.ItemHeight) + ListBox2.TopIndex Then
             EditTemplateItem()
-        ElseIf ListBox2.Items.Count < Math.Floor(e.Y / ListBox2.ItemHeight) Then
+        ElseIf ListBox2.Items.Count < Math.Floor(e.Y / ListBox2.ItemHeight) + ListBox2.TopIndex Then
             DoTemplateItem("")
         End If
     End Sub
 
     Private Sub ListBox7_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox7.MouseDoubleClick
-        If ListBox7.Items.Count < Math.Floor(e.Y / ListBox1.ItemHeight) Then
+        If ListBox7.Items.Count < Math.Floor(e.Y / ListBox1.ItemHeight) + ListBox7.TopIndex Then
             AddWordCaseItem()
         End If
     End Sub
 
     Private Sub ListBox3_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox3.MouseDoubleClick
-        If ListBox3.Items.Count < Math.Floor(e.Y / ListBox1.ItemHeight) Then
+        If ListBox3.Items.Count < Math.Floor(e.Y / ListBox1.ItemHeight) + ListBox3.TopIndex Then
             AddCaseItem()
         End If
     End Sub
 
     Private Sub ListBox4_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox4.MouseDoubleClick
-        If ListBox4.Items.Count < Math.Floor(e.Y / ListBox1.ItemHeight) Then
+        If ListBox4.Items.Count < Math.Floor(e.Y / ListBox1.ItemHeight) + ListBox4.TopIndex Then
             AddCamelItem()
         End If
     End Sub
 
     Private Sub ListBox5_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox5.MouseDoubleClick
-        If ListBox5.SelectedIndex = Math.Floor(e.Y / ListBox5.ItemHeight) Then
+        If ListBox5.SelectedIndex = Math.Floor(e.Y / ListBox5.ItemHeight) + ListBox5.TopIndex Then
             EditSubstItem()
-        ElseIf ListBox5.Items.Count < Math.Floor(e.Y / ListBox5.ItemHeight) Then
+        ElseIf ListBox5.Items.Count < Math.Floor(e.Y / ListBox5.ItemHeight) + ListBox5.TopIndex Then
             DoSubstItem("")
         End If
     End Sub
 
     Private Sub ListBox8_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox8.MouseDoubleClick
-        If ListBox8.SelectedIndex = Math.Floor(e.Y / ListBox8.ItemHeight) Then
+        If ListBox8.SelectedIndex = Math.Floor(e.Y / ListBox8.ItemHeight) + ListBox8.TopIndex Then
             EditUnicodeItem()
-        ElseIf ListBox8.Items.Count < Math.Floor(e.Y / ListBox8.ItemHeight) Then
+        ElseIf ListBox8.Items.Count < Math.Floor(e.Y / ListBox8.ItemHeight) + ListBox8.TopIndex Then
             DoUnicodeItem("")
         End If
     End Sub

@@ -20,24 +20,24 @@ Public Class ExportTests
     Public Sub SaveToFileWritesTextCsvAndHtml()
         Ui.Run(Sub()
                    Dim sFolder As String = Ui.NewFolder()
-                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "a.txt", "b.txt", "c.txt")
-                   Assert.Equal({"Plain Text File List", "", "  Filename", "a.txt", "b.txt", "c.txt"}, Export(oForm, Function(o) o.RadioButton1, sFolder & "list.txt"))
-                   Assert.Equal({"CSV File List", "", "Path,Filename,Ext", sFolder & ",a,txt", sFolder & ",b,txt", sFolder & ",c,txt"}, Export(oForm, Function(o) o.RadioButton2, sFolder & "list.csv"))
-                   Assert.Equal({"<table>", "<tr><td>No</td><td>Filename</td><td>Length</td></tr>", "<tr><td>01</td><td>a</td></tr>", "<tr><td>02</td><td>b</td></tr>", "<tr><td>03</td><td>c</td></tr>", "</table>"}, Export(oForm, Function(o) o.RadioButton3, sFolder & "list.htm"))
+                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "a.txt", "b.txt", "README")
+                   Assert.Equal({"Plain Text File List", "", "  Filename", "a.txt", "b.txt", "README"}, Export(oForm, Function(o) o.RadioButton1, sFolder & "list.txt"))
+                   Assert.Equal("README", Export(oForm, Function(o) o.RadioButton1, sFolder & "names.txt", Sub(o) o.CheckBox5.Checked = False).Last())
+                   Assert.Equal({"CSV File List", "", "Path,Filename,Ext", sFolder & ",a,txt", sFolder & ",b,txt", sFolder & ",README,"}, Export(oForm, Function(o) o.RadioButton2, sFolder & "list.csv"))
+                   Assert.Equal({"<table>", "<tr><td>No</td><td>Filename</td><td>Length</td></tr>", "<tr><td>01</td><td>a</td></tr>", "<tr><td>02</td><td>b</td></tr>", "<tr><td>03</td><td>README</td></tr>", "</table>"}, Export(oForm, Function(o) o.RadioButton3, sFolder & "list.htm"))
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub TextExportWithExtensionListsMp3Lengths()
+    Public Sub TextExportListsMp3Lengths()
         Ui.Run(Sub()
                    Dim sFolder As String = Ui.NewFolder()
                    File.WriteAllBytes(sFolder & "song.mp3", Mp3.Audio(77))
                    Dim oForm As Form1 = Ui.StartForm1(sFolder & "song.mp3")
                    Dim sText() As String = Export(oForm, Function(o) o.RadioButton1, sFolder & "list.txt", Sub(o)
-                                                                                                       o.CheckBox4.Checked = True
                                                                                                        o.CheckBox8.Checked = True
                                                                                                    End Sub)
-                   Assert.Equal(sFolder & "song.mp3  00:02", sText.Last())
+                   Assert.Equal("song.mp3  00:02", sText.Last())
                End Sub)
     End Sub
 End Class

@@ -55,12 +55,13 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub AddedEntriesSurviveSaveNowAndRestart()
+    Public Sub AddedEntriesAndTheDisplayChoiceSurviveSaveNowAndRestart()
         Ui.Run(Sub()
                    Ui.NewFolder()
                    Dim oForm As Form1 = Ui.StartForm1()
                    InSettings(oForm, Sub(oSettings)
                                          oSettings.RadioButton1.Checked = True
+                                         oSettings.RadioButton5.Checked = True
                                          oSettings.TabControl1.SelectedTab = oSettings.TabPage9
                                          Dialogs.WhenModal(Sub(oInput)
                                                                DirectCast(oInput, Input1).TextBox1.Text = "y'all"
@@ -84,9 +85,59 @@ Public Class SettingsTests
         Ui.Run(Sub()
                    Dim oForm As Form1 = Ui.StartForm1()
                    Assert.Contains("y'all", oForm.sArray)
+                   Assert.True(MyProject.Forms.Settings.RadioButton5.Checked)
                    InSettings(oForm, Sub(oSettings) oSettings.OK_Button.PerformClick())
                    Assert.Contains("zz|y", oForm.sSubstArray)
                    Assert.Contains(ChrW(&HE9) & "|e", oForm.sUnicodeArray)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SavingToTheUserFolderRemovesTheProgramFolderCopy()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   Dim sOld As String = Path.Combine(Path.GetDirectoryName(GetType(Form1).Assembly.Location), "FastFileRenamerPlus.ini")
+                   Dim sStartFolder As String = Directory.GetCurrentDirectory()
+                   File.WriteAllLines(sOld, {"[settings]", "DeleteOldIni=Checked"})
+                   Try
+                       Directory.SetCurrentDirectory(sFolder)
+                       Dim oForm As Form1 = Ui.StartForm1()
+                       InSettings(oForm, Sub(oSettings)
+                                             oSettings.RadioButton1.Checked = True
+                                             Dialogs.WhenModal(Sub(oMessage) Dialogs.ClickButton(oMessage, "OK"))
+                                             oSettings.Button1.PerformClick()
+                                             oSettings.OK_Button.PerformClick()
+                                         End Sub)
+                       Assert.False(File.Exists(sOld))
+                       Assert.True(File.Exists(sFolder & "FFR Plus\FastFileRenamerPlus.ini"))
+                   Finally
+                       Directory.SetCurrentDirectory(sStartFolder)
+                       File.Delete(sOld)
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DoubleClickOnAScrolledListEditsTheEntryUnderThePointer()
+        Ui.Run(Sub()
+                   Ui.NewFolder()
+                   Dim oForm As Form1 = Ui.StartForm1()
+                   InSettings(oForm, Sub(oSettings)
+                                         oSettings.TabControl1.SelectedTab = oSettings.TabPage15
+                                         Dim oList As ListBox = oSettings.ListBox8
+                                         oList.SelectedIndex = 7
+                                         oList.TopIndex = 5
+                                         Assert.Equal(5, oList.TopIndex)
+                                         Dim sEdited As String = Nothing
+                                         Dialogs.WhenModal(Sub(oInput)
+                                                               sEdited = DirectCast(oInput, Input2).Label1.Text
+                                                               Dialogs.ClickButton(oInput, "Cancel")
+                                                           End Sub)
+                                         GetType(Control).GetMethod("OnMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oList, {New MouseEventArgs(MouseButtons.Left, 2, 5, 2 * oList.ItemHeight + 1, 0)})
+                                         Application.DoEvents()
+                                         Assert.Contains(" " & Split(CStr(oList.Items(7)), vbTab)(0) & " ", sEdited)
+                                         oSettings.Cancel_Button.PerformClick()
+                                     End Sub)
                End Sub)
     End Sub
 

@@ -36,7 +36,7 @@ Module Ui
     ''' Starts the main form as the program does, with these arguments on the command line.
     ''' </summary>
     Public Function StartForm1(ByVal ParamArray sArgs() As String) As Form1
-        Dim sArgv As New List(Of String) From {"WindowsApplication1.exe"}
+        Dim sArgv As New List(Of String) From {GetType(Form1).Assembly.Location}
         sArgv.AddRange(sArgs)
         mono_runtime_set_main_args(sArgv.Count, sArgv.Select(Function(s) Marshal.StringToHGlobalAnsi(s)).ToArray())
         Dim oForm As Form1 = MyProject.Forms.Form1
