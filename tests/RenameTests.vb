@@ -153,21 +153,14 @@ Public Class RenameTests
     End Sub
 
     <Fact>
-    Public Sub FebruaryDatesAreReformatted()
-        Assert.Equal({"14-02-2025.txt"}, Simulated("14 February 2025.txt", Sub(oForm)
-                                                                              oForm.CheckBox1.Checked = True
-                                                                              oForm.ComboBox7.Text = "dd Mmmm yyyy"
-                                                                              oForm.ComboBox8.Text = "dd-mm-yyyy"
-                                                                          End Sub))
-    End Sub
-
-    <Fact>
-    Public Sub DatesAfterOtherWordsAreFound()
-        Assert.Equal({"Party 17-05-2024.txt"}, Simulated("Party 17 May 2024.txt", Sub(oForm)
-                                                                                     oForm.CheckBox1.Checked = True
-                                                                                     oForm.ComboBox7.Text = "dd Mmmm yyyy"
-                                                                                     oForm.ComboBox8.Text = "dd-mm-yyyy"
-                                                                                 End Sub))
+    Public Sub DatesAreReformattedWhereverTheyStand()
+        Dim job As Action(Of Form1) = Sub(oForm)
+                                          oForm.CheckBox1.Checked = True
+                                          oForm.ComboBox7.Text = "dd Mmmm yyyy"
+                                          oForm.ComboBox8.Text = "dd-mm-yyyy"
+                                      End Sub
+        Assert.Equal({"14-02-2025.txt"}, Simulated("14 February 2025.txt", job))
+        Assert.Equal({"Party 17-05-2024.txt"}, Simulated("Party 17 May 2024.txt", job))
     End Sub
 
     <Fact>

@@ -134,7 +134,6 @@ Public Class SettingsTests
                                                                Dialogs.ClickButton(oInput, "Cancel")
                                                            End Sub)
                                          GetType(Control).GetMethod("OnMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oList, {New MouseEventArgs(MouseButtons.Left, 2, 5, 2 * oList.ItemHeight + 1, 0)})
-                                         Application.DoEvents()
                                          Assert.Contains(" " & Split(CStr(oList.Items(7)), vbTab)(0) & " ", sEdited)
                                          oSettings.Cancel_Button.PerformClick()
                                      End Sub)
