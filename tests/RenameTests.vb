@@ -194,7 +194,7 @@ Public Class RenameTests
     Private Sub EditFirstName(ByVal oForm As Form1, ByVal sName As String)
         oForm.Button14.PerformClick()
         oForm.DataGridView1.CurrentCell = oForm.DataGridView1.Rows(0).Cells(2)
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oForm.DataGridView1, {New DataGridViewCellEventArgs(2, 0)})
+        Dialogs.Raise(oForm.DataGridView1, "CellDoubleClick", New DataGridViewCellEventArgs(2, 0))
         oForm.DataGridView1.EditingControl.Text = sName
         oForm.DataGridView1.CurrentCell = oForm.DataGridView1.Rows(0).Cells(0)
     End Sub
@@ -256,7 +256,7 @@ Public Class RenameTests
                    Dim oForm As Form1 = Ui.StartForm1()
                    Dim sDropped() As String = {sFolder & "d.txt", sFolder & "sub"}
                    Dim oDrop As New DragEventArgs(New DataObject(DataFormats.FileDrop, sDropped.Select(Function(s) s.Replace("\", "/")).ToArray()), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
-                   GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oForm.DataGridView1, {oDrop})
+                   Dialogs.Raise(oForm.DataGridView1, "DragDrop", oDrop)
                    Assert.Equal({"d.txt", "e.txt"}, Names(oForm))
                    Assert.Equal({sFolder, sFolder & "sub\"}, oForm.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(3).Value)))
                End Sub)

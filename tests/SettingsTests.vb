@@ -133,7 +133,7 @@ Public Class SettingsTests
                                                                sEdited = DirectCast(oInput, Input2).Label1.Text
                                                                Dialogs.ClickButton(oInput, "Cancel")
                                                            End Sub)
-                                         GetType(Control).GetMethod("OnMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oList, {New MouseEventArgs(MouseButtons.Left, 2, 5, 2 * oList.ItemHeight + 1, 0)})
+                                         Dialogs.Raise(oList, "MouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 2 * oList.ItemHeight + 1, 0))
                                          Assert.Contains(" " & Split(CStr(oList.Items(7)), vbTab)(0) & " ", sEdited)
                                          oSettings.Cancel_Button.PerformClick()
                                      End Sub)

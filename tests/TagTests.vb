@@ -51,7 +51,7 @@ Public Class TagTests
                    File.WriteAllBytes(sFolder & "one.mp3", Mp3.V2Tag(3, "TIT2", "Title", "TALB", "Album A", "TYER", "2001").Concat(Mp3.Audio()).ToArray())
                    Dim oForm As Form1 = StartOnTagTab(sFolder & "one.mp3")
                    oForm.ComboBox4.Text = "Rock"
-                   GetType(DataGridView).GetMethod("OnCellMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oForm.DataGridView1, {New DataGridViewCellMouseEventArgs(2, 0, 5, 5, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))})
+                   Dialogs.Raise(oForm.DataGridView1, "CellMouseClick", New DataGridViewCellMouseEventArgs(2, 0, 5, 5, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)))
                    oForm.ContextMenuStrip2.Items(0).PerformClick()
                    oForm.ContextMenuStrip1.Items(10).PerformClick()
                    Assert.Equal({"Album A", "2001", ""}, {oForm.TextBox5.Text, oForm.TextBox6.Text, oForm.ComboBox4.Text})
@@ -108,7 +108,7 @@ Public Class TagTests
                    Ui.NewFolder()
                    Dim oForm As Form1 = StartOnTagTab()
                    oForm.PictureBox1.Visible = True
-                   GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oForm.PictureBox1, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+                   Dialogs.Raise(oForm.PictureBox1, "Click", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                    Assert.False(oForm.PictureBox1.Visible)
                End Sub)
     End Sub

@@ -104,6 +104,13 @@ Module Dialogs
     End Sub
 
     ''' <summary>
+    ''' Raises the control's event as the user's mouse or drop would, through its On method.
+    ''' </summary>
+    Public Sub Raise(ByVal oControl As Control, ByVal sEvent As String, ByVal oArgs As EventArgs)
+        oControl.GetType().GetMethod("On" & sEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oControl, {oArgs})
+    End Sub
+
+    ''' <summary>
     ''' Answers the next file dialog with this file.
     ''' </summary>
     Public Sub ChooseFile(ByVal sFile As String)
