@@ -42,7 +42,7 @@ Partial Public Class Form1
                 nColumnWidth = Math.Floor((((c.Width / nTotalWidth) * nTotalWidth) * (e.MarginBounds.Width / nTotalWidth)))
                 ' This is overwritten for every column, so the row height used on all pages is the
                 ' last column's header height plus 11.
-                nRowsPerPage = CShort(e.Graphics.MeasureString(c.HeaderText, c.InheritedStyle.Font, nColumnWidth).Height + 11)
+                nRowsPerPage = CShort(e.Graphics.MeasureString(c.HeaderText, DataGridView1.DefaultCellStyle.Font, nColumnWidth).Height + 11)
                 fX.Add(nLeftMargin)
                 fw.Add(nColumnWidth)
                 fColType.Add(c.GetType)
@@ -89,7 +89,7 @@ Partial Public Class Form1
                         For Each col In DataGridView1.Columns
                             e.Graphics.FillRectangle(New SolidBrush(Drawing.Color.LightGray), New Rectangle(fX(nCount), nTopMargin, fw(nCount), nRowsPerPage))
                             e.Graphics.DrawRectangle(Pens.Black, New Rectangle(fX(nCount), nTopMargin, fw(nCount), nRowsPerPage))
-                            e.Graphics.DrawString(col.HeaderText, col.InheritedStyle.Font, New SolidBrush(col.InheritedStyle.ForeColor), New RectangleF(fX(nCount), nTopMargin, fw(nCount), nRowsPerPage), oStringFormat)
+                            e.Graphics.DrawString(col.HeaderText, DataGridView1.DefaultCellStyle.Font, New SolidBrush(DataGridView1.DefaultCellStyle.ForeColor), New RectangleF(fX(nCount), nTopMargin, fw(nCount), nRowsPerPage), oStringFormat)
                             nCount = nCount + 1
                         Next
                         NewPage = False

@@ -40,4 +40,23 @@ Public Class ExportTests
                    Assert.Equal("song.mp3  00:02", sText.Last())
                End Sub)
     End Sub
+    <Fact>
+    Public Sub PrintPageDrawsTheColumnHeadings()
+        Ui.Run(Sub()
+                   Dim oForm As Form1 = Ui.StartWithFiles(Ui.NewFolder(), "a.txt", "b c.txt", "c.txt")
+                   Dim oPage As New Bitmap(850, 1100)
+                   Dim oGraphics As Graphics = Graphics.FromImage(oPage)
+                   oGraphics.Clear(Color.White)
+                   Dialogs.Raise(oForm.PrintDocument1, "BeginPrint", New Printing.PrintEventArgs())
+                   Dim oArgs As New Printing.PrintPageEventArgs(oGraphics, New Rectangle(100, 100, 650, 900), New Rectangle(0, 0, 850, 1100), New Printing.PageSettings())
+                   Dialogs.Raise(oForm.PrintDocument1, "PrintPage", oArgs)
+                   oGraphics.Flush()
+                   ' The first heading cell starts at the left margin; its inside, 3 pixels in from
+                   ' the border, holds the heading text and not only the grey fill.
+                   Dim nWidth As Integer = oForm.DataGridView1.Columns(0).Width * 650 \ oForm.DataGridView1.Columns.Cast(Of DataGridViewColumn).Sum(Function(c) c.Width)
+                   Dim oInside = From x In Enumerable.Range(103, nWidth - 6) From y In Enumerable.Range(103, 14) Select oPage.GetPixel(x, y).ToArgb()
+                   Assert.Contains(oInside, Function(n) n <> Color.LightGray.ToArgb())
+                   Assert.False(oArgs.HasMorePages)
+               End Sub)
+    End Sub
 End Class

@@ -104,9 +104,10 @@ Module Dialogs
     End Sub
 
     ''' <summary>
-    ''' Raises the control's event as the user's mouse or drop would, through its On method.
+    ''' Raises the control's event as the user's mouse or drop would, or the printing system
+    ''' does, through its On method.
     ''' </summary>
-    Public Sub Raise(ByVal oControl As Control, ByVal sEvent As String, ByVal oArgs As EventArgs)
+    Public Sub Raise(ByVal oControl As System.ComponentModel.Component, ByVal sEvent As String, ByVal oArgs As EventArgs)
         oControl.GetType().GetMethod("On" & sEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oControl, {oArgs})
     End Sub
 
