@@ -40,6 +40,7 @@ Public Class ExportTests
                    Assert.Equal("song.mp3  00:02", sText.Last())
                End Sub)
     End Sub
+
     <Fact>
     Public Sub PrintPageDrawsTheColumnHeadings()
         Ui.Run(Sub()
@@ -54,7 +55,7 @@ Public Class ExportTests
                    ' The first heading cell starts at the left margin; its inside, 3 pixels in from
                    ' the border, holds the heading text and not only the grey fill.
                    Dim nWidth As Integer = oForm.DataGridView1.Columns(0).Width * 650 \ oForm.DataGridView1.Columns.Cast(Of DataGridViewColumn).Sum(Function(c) c.Width)
-                   Dim oInside = From x In Enumerable.Range(103, nWidth - 6) From y In Enumerable.Range(103, 14) Select oPage.GetPixel(x, y).ToArgb()
+                   Dim oInside As IEnumerable(Of Integer) = From x In Enumerable.Range(103, nWidth - 6) From y In Enumerable.Range(103, 14) Select oPage.GetPixel(x, y).ToArgb()
                    Assert.Contains(oInside, Function(n) n <> Color.LightGray.ToArgb())
                    Assert.False(oArgs.HasMorePages)
                End Sub)

@@ -104,11 +104,11 @@ Module Dialogs
     End Sub
 
     ''' <summary>
-    ''' Raises the control's event as the user's mouse or drop would, or the printing system
-    ''' does, through its On method.
+    ''' Raises the control's or print document's event as the user's mouse or drop, or the
+    ''' printing system, would, through its On method.
     ''' </summary>
-    Public Sub Raise(ByVal oControl As System.ComponentModel.Component, ByVal sEvent As String, ByVal oArgs As EventArgs)
-        oControl.GetType().GetMethod("On" & sEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oControl, {oArgs})
+    Public Sub Raise(ByVal oComponent As System.ComponentModel.Component, ByVal sEvent As String, ByVal oArgs As EventArgs)
+        oComponent.GetType().GetMethod("On" & sEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oComponent, {oArgs})
     End Sub
 
     ''' <summary>
