@@ -433,6 +433,7 @@ Partial Public Class Form1
         ' The preview draws through PrintDocument1, so it shows the same pages the print command
         ' would send.
         PreviewDlg.Document = PrintDocument1 'need to set the printer that the preview dialog will communicate with using console options to setup etc
+        PrintDocument1.PrintController = New StandardPrintController
         PreviewDlg.ShowDialog()
     End Sub
 
@@ -441,6 +442,7 @@ Partial Public Class Form1
         PrintDialog1.AllowSomePages = True
         PrintDialog1.ShowHelp = True
         PrintDialog1.Document = PrintDocument1
+        PrintDocument1.PrintController = New StandardPrintController
         Result = PrintDialog1.ShowDialog()
         If Result = Windows.Forms.DialogResult.OK Then
             ' If the file dialog is cancelled, printing still goes ahead with the printer settings
