@@ -228,11 +228,11 @@ Partial Public Class Form1
                         ' written whole, including blank entries.
                         If sUnicodeArray(k) <> "" Then
                             ea = Split(sUnicodeArray(k), "|") 'split to stringarray with Unicode|replacement entries
-                            ' Only the first character of the left part is kept, stored as its hex
-                            ' code point, so "é|e" is written as "E9|e". Every non-empty entry
-                            ' needs a "|", otherwise ea(1) throws and the save ends in the Catch
-                            ' below.
-                            sLine = Conversion.Hex(AscW(ea(0))) & "|" & ea(1) 'need to first convert Unicode to Hexadecimal in case AscW command has returned a number containing A-F characters
+                            ' Only the first character, or surrogate pair, of the left part is
+                            ' kept, stored as its hex code point, so "é|e" is written as "E9|e".
+                            ' Every non-empty entry needs a "|", otherwise ea(1) throws and the
+                            ' save ends in the Catch below.
+                            sLine = Settings.CodePointHex(ea(0)) & "|" & ea(1) 'need to first convert Unicode to Hexadecimal
                             myStreamWriter.WriteLine(sLine)
                         End If
                     Next k
@@ -381,7 +381,8 @@ Partial Public Class Form1
     End Function
 
     Private Sub CopySelectedFilenameToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopySelectedFilenameToolStripMenuItem.Click
-        ' Needs a current row. With an empty grid CurrentRow is Nothing and this line throws.
+        ' Needs a current row. With an empty grid CurrentRow is Nothing and nothing is copied.
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
         My.Computer.Clipboard.SetText(DataGridView1.CurrentRow.Cells(2).Value) 'copy selected filename to clipboard
     End Sub
 

@@ -102,7 +102,7 @@ Partial Public Class Form1
                     ' Cells are matched to the page-1 lists by position, so the column set must
                     ' stay the same for the whole print job.
                     For Each cs In r.Cells
-                        If cs.Value <> Nothing Then
+                        If cs.Value IsNot Nothing Then
                             sValue = cs.Value.ToString
                         Else
                             sValue = ""
@@ -117,11 +117,12 @@ Partial Public Class Form1
 
                         ElseIf fColType(nCount) Is GetType(DataGridViewButtonColumn) Then
 
-                            oButton.Text = (cs.Value).ToString
+                            oButton.Text = sValue
                             oButton.Size = New Size(CInt(fw(nCount)), nRowsPerPage)
                             bmA = New Bitmap(oButton.Width, oButton.Height)
                             oButton.DrawToBitmap(bmA, New Rectangle(0, 0, bmA.Width, bmA.Height))
                             e.Graphics.DrawImage(bmA, New Point(CInt(fX(nCount)), nTopMargin))
+                            bmA.Dispose()
 
                         ElseIf fColType(nCount) Is GetType(DataGridViewCheckBoxColumn) Then
 
@@ -134,6 +135,8 @@ Partial Public Class Form1
                             ' cell. Example: a 100 by 30 cell puts it at (43, 8).
                             oCheckbox.DrawToBitmap(bmp, New Rectangle(CInt((bmp.Width - oCheckbox.Width) / 2), CInt((bmp.Height - oCheckbox.Height) / 2), oCheckbox.Width, oCheckbox.Height))
                             e.Graphics.DrawImage(bmp, New Point(CInt(fX(nCount)), nTopMargin))
+                            g2.Dispose()
+                            bmp.Dispose()
 
                         ElseIf fColType(nCount) Is GetType(DataGridViewComboBoxColumn) Then
 
@@ -141,9 +144,10 @@ Partial Public Class Form1
                             bmB = New Bitmap(oComboBox.Width, oComboBox.Height)
                             oComboBox.DrawToBitmap(bmB, New Rectangle(0, 0, bmB.Width, bmB.Height))
                             e.Graphics.DrawImage(bmB, New Point(CInt(fX(nCount)), nTopMargin))
+                            bmB.Dispose()
                             ' The value is drawn over the rendered combo box, in a box 16 narrower
                             ' than the column.
-                            e.Graphics.DrawString(cs.Value.ToString, cs.InheritedStyle.Font, New SolidBrush(cs.InheritedStyle.ForeColor), New RectangleF(fX(nCount) + 1, nTopMargin, fw(nCount) - 16, nRowsPerPage), oStringFormatComboBox)
+                            e.Graphics.DrawString(sValue, cs.InheritedStyle.Font, New SolidBrush(cs.InheritedStyle.ForeColor), New RectangleF(fX(nCount) + 1, nTopMargin, fw(nCount) - 16, nRowsPerPage), oStringFormatComboBox)
 
                         ElseIf fColType(nCount) Is GetType(DataGridViewImageColumn) Then
 
@@ -511,6 +515,10 @@ Partial Public Class Form1
 
         Else
 
+            ' At the undo limit there is no slot for the snapshot, so the edit is refused.
+            e.Cancel = True
+            bEditingFilename = False
+
             If Settings.CheckBox3.Checked = True Then
 
                 MessageBox.Show(sSimLimitMessage, sSimLimitCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -539,7 +547,7 @@ Partial Public Class Form1
 
         If bEditingFilename = True Then
 
-            If CheckBox6.Checked = True Then
+            If CheckBox6.Checked = True And sSavedFileExt <> "" Then
 
                 ' Restores the extension removed in CellBeginEdit.
                 DataGridView1.Rows(e.RowIndex).Cells(2).Value = DataGridView1.Rows(e.RowIndex).Cells(2).Value + "." + sSavedFileExt

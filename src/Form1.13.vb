@@ -312,7 +312,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Make_Selected_Row_Visible(ByVal nIndex As Integer)
         If DataGridView1.FirstDisplayedScrollingRowIndex > nIndex - 1 Then
-            DataGridView1.FirstDisplayedScrollingRowIndex = nIndex - 1
+            DataGridView1.FirstDisplayedScrollingRowIndex = Math.Max(nIndex - 1, 0)
         Else
             Dim nNumRows As Integer = Get_Num_Rows_Displayed()
             If DataGridView1.FirstDisplayedScrollingRowIndex < nIndex - nNumRows + 2 Then
@@ -325,11 +325,10 @@ Partial Public Class Form1
     ''' it is visible, divided by the template row height.
     ''' </summary>
     Private Function Get_Num_Rows_Displayed() As Integer
-        Dim nNumRows As Integer
+        Dim nNumRows As Double
         nNumRows = DataGridView1.Height - DataGridView1.ColumnHeadersHeight
         If DataGridView1.Controls.OfType(Of HScrollBar)().SingleOrDefault().Visible Then
-            ' For example, (300 - 23 - 17) / 22 = 11.8, and assigning that to an Integer rounds it
-            ' to 12.
+            ' For example, (300 - 23 - 17) / 22 = 11.8, whose fraction is then checked below.
             nNumRows = (nNumRows - DataGridView1.Controls.OfType(Of HScrollBar)().SingleOrDefault().Height) / DataGridView1.RowTemplate.Height
         Else
             nNumRows = nNumRows / DataGridView1.RowTemplate.Height

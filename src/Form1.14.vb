@@ -466,7 +466,7 @@ Partial Public Class Form1
         Dim nPos As Integer
         Dim nLoc As Integer
         Dim sFind As String = ""
-        Dim nCount As Integer = -1
+        Dim nCount As Integer = 1
         Dim compString As CompareMethod = CompareMethod.Text
 
         ' sArray must be assigned before this runs. Each entry is a word written with its
@@ -494,8 +494,8 @@ Partial Public Class Form1
                         End If
                     Else
                         ' At the very start of the name there is no preceding character to test.
-                        ' Every occurrence in the whole name is replaced by the entry as written,
-                        ' including its letter case.
+                        ' This first occurrence is replaced by the entry as written, including its
+                        ' letter case.
                         sFilename = Replace(sFilename, sFind, sArray(i), , nCount, CompareMethod.Text)
                     End If
                 End If

@@ -122,7 +122,7 @@ Partial Public Class Form1
 
     Private Sub Check_Display_Selected_Row()
 
-        Dim i As Integer
+        Dim i As Double
         Dim nRow As Integer
         Dim nArray() As Integer
         Dim nDisplayedRows As Integer

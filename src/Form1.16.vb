@@ -110,14 +110,16 @@ Partial Public Class Form1
                 End If
                 ' nMinimum is the 1-based offset of the nearest date letter in the rest of the
                 ' template. In "-mm-dd", nMinimum is 2, so the literal "-" is stored and the
-                ' cursor moves onto the "m".
-                If nThisToken + nMinimum - 1 < Len(sSearchPattern) Then
+                ' cursor moves onto the "m". With no date letter left, the rest of the template
+                ' is the last token.
+                If nThisToken + nMinimum - 1 <= Len(sSearchPattern) Then
                     TemplateTok(nTokenCount) = Mid(sSearchPattern, nThisToken, nMinimum - 1)
                     nTokenCount = nTokenCount + 1
                     nThisToken = nMinimum + nThisToken - 1
                 Else
                     TemplateTok(nTokenCount) = Mid(sSearchPattern, nThisToken)
-                    nThisToken = nThisToken + 1
+                    nTokenCount = nTokenCount + 1
+                    nThisToken = Len(sSearchPattern) + 1
                 End If
             End If
             ' The array holds slots 0 to 12, so tokenizing stops once 13 tokens exist.
@@ -290,10 +292,9 @@ Partial Public Class Form1
                     sLengthChar = ""
                 End If
                 If CheckDateNum(sFilename, nNextToken, 1, sLengthChar) Then nLength = 1
-                ' A single "m" takes a second digit only when that digit is not the last character
-                ' of the name. In a 10-character name ending "12", a month starting at position 9
-                ' reads as "1".
-                If nLength = 1 And nNextToken < Len(sFilename) - 1 Then
+                ' A single "m" takes a second digit when one follows, so a name ending "12" reads
+                ' as month 12.
+                If nLength = 1 And nNextToken < Len(sFilename) Then
                     If IsNumeric(Mid(sFilename, nNextToken + 1, 1)) Then nLength = 2
                 End If
                 If nLength > 0 Then

@@ -77,10 +77,10 @@ Partial Public Class Form1
                     sYearPart = Settings.NumericUpDown5.Value.ToString
                 End If
             End If
-            ' The string is built day first, but Date.Parse reads it in the current culture's date
-            ' order. DayOfWeek.ToString gives the English enum name, such as "Monday", whatever
-            ' sDayText holds.
-            MyDay = Date.Parse(sDayPart & "/" & sMonthPart & "/" & sYearPart)
+            ' The string is built day first, so it is read in a day-first culture whatever the
+            ' machine's. DayOfWeek.ToString gives the English enum name, such as "Monday",
+            ' whatever sDayText holds.
+            MyDay = Date.Parse(sDayPart & "/" & sMonthPart & "/" & sYearPart, New Globalization.CultureInfo("en-GB"))
             sLongDayName = MyDay.DayOfWeek.ToString()
             sShortDayName = Mid(sLongDayName, 1, 3)
         End If
@@ -185,7 +185,7 @@ Partial Public Class Form1
         Dim j As Integer = 0
         Dim bFound As Boolean = False
 
-        While i < Len(sString) And Not bFound
+        While i <= Len(sString) And Not bFound
             ' A slice can pass IsNumeric while starting with a space or a sign, as in " 12". The
             ' single-character test makes the match start on a digit. Near the end, Mid returns
             ' fewer than nLength characters.

@@ -436,8 +436,10 @@ Partial Public Class Form1
         For i = LBound(sArgs) To UBound(sArgs)
             Dim arg As String = Replace(sArgs(i), """", "")
 
-            ' File.GetAttributes throws for a path that does not exist. A folder passed while
-            ' CheckBox8 is unchecked falls into the else branch and is added as a single row.
+            ' A path that does not exist is left out, as File.GetAttributes throws for it. A
+            ' folder passed while CheckBox8 is unchecked falls into the else branch and is added
+            ' as a single row.
+            If Not File.Exists(arg) And Not Directory.Exists(arg) Then Continue For
             If (File.GetAttributes(arg) And FileAttributes.Directory) = FileAttributes.Directory And CheckBox8.Checked = True Then
                 'its a folder - add all the files it contains
                 For Each foundFile As String In My.Computer.FileSystem.GetFiles(arg, SearchOpt, "*.*")

@@ -73,7 +73,7 @@ Partial Public Class Form1
     ' format of entries in array is "<unicode string / replacement string" e.g. Hyphen / -
     Public sUnicodeArrayDefault() As String = New String() {ChrW(nHyphen) & "|-", ChrW(nFigureDash) & "|-", ChrW(nEnDash) & "|-", ChrW(nEmDash) & _
         "|-", ChrW(nHorizontalBar) & "|-", ChrW(nLeftSingleQuote) & "|'", ChrW(nRightSingleQuote) & "|'", ChrW(nSingleLowQuote) & "|'", ChrW(nSingleRevQuote) & _
-        "|'", ChrW(nLeftDoubleQuote) & "|''", ChrW(nRightDoubleQuote) & "|'", ChrW(nLowDoubleQuote) & "|''", ChrW(nRevDoubleQuote) & "|''", ChrW(nBullet) & "|-", _
+        "|'", ChrW(nLeftDoubleQuote) & "|''", ChrW(nRightDoubleQuote) & "|''", ChrW(nLowDoubleQuote) & "|''", ChrW(nRevDoubleQuote) & "|''", ChrW(nBullet) & "|-", _
         ChrW(nTriBullet) & "|-", ChrW(nFractionSlash) & "|-", ChrW(nRightPointer) & "|-", ChrW(nBigSolidus) & "|-", ChrW(nFullDoubleQuote) & "|''", ChrW(nFullApostrophe) & "|''", _
         ChrW(nFullHyphen) & "|-", ChrW(nFullSolidus) & "|-", ChrW(nFullAsterisk) & "|#", ChrW(nFullPlus) & "|+", ChrW(nFullColon) & "|-", ChrW(nFullQuestionMark) & "|"}
     ''' <summary>
@@ -106,7 +106,7 @@ Partial Public Class Form1
     Public sRegExSearchDefault() As String = New String() {"(\d{2}) (.*) - (.*)", "(.*) - (.*)", "([^A-Z])([A-Z])", "^\w{4}"}
     Public sRegExSearchArray(sRegExSearchDefault.Length) As String
     'Regular Expression Replace Array - Replace regular expression with this
-    Public sRegExReplaceDefault() As String = New String() {"$1 $3 - $2", "$2 - $1", "$1", "$1_$2"}
+    Public sRegExReplaceDefault() As String = New String() {"$1 $3 - $2", "$2 - $1", "$1_$2", "$1"}
     ''' <summary>
     ''' Worked example with Regex.Replace: "(\d{2}) (.*) - (.*)" with "$1 $3 - $2" turns "01 Artist
     ''' - Title" into "01 Title - Artist".

@@ -145,9 +145,9 @@ Partial Public Class Form1
     Function SplitQuotedArgs(ByVal args As String) As String()
         Dim i As Integer, QINARG As Boolean = False
         Dim arg As String, nArgs = 0
-        ' Each pair of adjacent spaces becomes one space in a single pass, and leading and
-        ' trailing spaces are removed so they don't create empty first or last arguments.
-        args = Trim(Replace(args, "  ", " "))
+        ' Each run of spaces becomes one space, and leading and trailing spaces are removed so
+        ' they don't create empty arguments.
+        args = Trim(System.Text.RegularExpressions.Regex.Replace(args, " {2,}", " "))
         ' Sized to the character count because there can never be more arguments than characters.
         ' Empty input gives a zero-length array here.
         Dim argv(Len(args) - 1) As String

@@ -548,7 +548,7 @@ Partial Public Class Form1
 
 
                                 ' stem1 holds the name before any insertion, for the change test
-                                ' at the end. The random-number step below reuses it.
+                                ' at the end.
                                 stem1 = scheck
 
                                 ' do the main work
@@ -616,9 +616,11 @@ Partial Public Class Form1
                                             p1 = p1 & CStr((oldFn + Convert.ToDouble(Me.NumericUpDown5.Value) - 1))
                                         End If
                                         ' Negative positions count from the end: -1 appends after
-                                        ' the last character.
-                                        scheck = Mid(scheck, 1, Len(scheck) + Me.NumericUpDown6.Value + 1) & p1 & _
-                                                Mid(scheck, Len(scheck) + Me.NumericUpDown6.Value + 2)
+                                        ' the last character. A shift past the start is clamped
+                                        ' to the beginning.
+                                        q = Len(scheck) + Me.NumericUpDown6.Value + 1
+                                        If q < 0 Then q = 0
+                                        scheck = Mid(scheck, 1, q) & p1 & Mid(scheck, q + 1)
                                         ' need a space between increment and the rest of the name
 
                                     End If
@@ -644,19 +646,21 @@ Partial Public Class Form1
                                     If Me.NumericUpDown7.Value > 0 Then
                                         scheck = Mid(scheck, 1, Me.NumericUpDown7.Value - 1) & sDate1 & Mid(scheck, Me.NumericUpDown7.Value)
                                     ElseIf Me.NumericUpDown7.Value < 0 Then
-                                        scheck = Mid(scheck, 1, Len(scheck) + Me.NumericUpDown7.Value + 1) & sDate1 & _
-                                                Mid(scheck, Len(scheck) + Me.NumericUpDown7.Value + 2)
+                                        q = Len(scheck) + Me.NumericUpDown7.Value + 1
+                                        If q < 0 Then q = 0
+                                        scheck = Mid(scheck, 1, q) & sDate1 & Mid(scheck, q + 1)
                                     End If
                                 End If
 
                                 ' insert random number
                                 If CheckBox28.Checked = True Then
-                                    stem1 = FormatAppendRnd()
+                                    Dim sRandom As String = FormatAppendRnd()
                                     If Me.NumericUpDown7.Value > 0 Then
-                                        scheck = Mid(scheck, 1, Me.NumericUpDown7.Value - 1) & stem1 & Mid(scheck, Me.NumericUpDown7.Value)
+                                        scheck = Mid(scheck, 1, Me.NumericUpDown7.Value - 1) & sRandom & Mid(scheck, Me.NumericUpDown7.Value)
                                     ElseIf Me.NumericUpDown7.Value < 0 Then
-                                        scheck = Mid(scheck, 1, Len(scheck) + Me.NumericUpDown7.Value + 1) & stem1 & _
-                                                Mid(scheck, Len(scheck) + Me.NumericUpDown7.Value + 2)
+                                        q = Len(scheck) + Me.NumericUpDown7.Value + 1
+                                        If q < 0 Then q = 0
+                                        scheck = Mid(scheck, 1, q) & sRandom & Mid(scheck, q + 1)
                                     End If
 
                                 End If
@@ -816,6 +820,7 @@ Partial Public Class Form1
                     ReDim Preserve iSimulate(nSimIndex + 1)
                     ReDim Preserve dSimulate1(nMax, Me.DataGridView1.Rows.Count)
                     ReDim Preserve dSimulate2(nMax, Me.DataGridView1.Rows.Count)
+                    iSimulate(nSimIndex) = Me.DataGridView1.Rows.Count
 
                     Dim tagTemplate As String = ComboBox2.Text
 
@@ -922,6 +927,8 @@ Partial Public Class Form1
 
                                         working_Filename = Replace(working_Filename, "%album%", tempFilename)
                                         working_Filename = Replace(working_Filename, "%genre%", newFilename)
+                                        ' A tag value may hold characters a file name cannot.
+                                        working_Filename = RemoveReservedChars(working_Filename)
 
                                         ' add extension back
                                         ' reconstruct filename

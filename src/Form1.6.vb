@@ -34,7 +34,7 @@ Partial Public Class Form1
         ' The text compare finds the token in any case. The binary checks below then choose the
         ' output: "Qqqq" gives "Monday", "QQQQ" gives "MONDAY", and anything else gives "monday".
         If InStr(sDateMask, DAY_OF_WEEK, CompareMethod.Text) > 0 Then
-            dDateFile = DateTime.Parse(sFileDate)
+            dDateFile = DateTime.Parse(sFileDate, New Globalization.CultureInfo("en-GB"))
             sDateString = dDateFile.DayOfWeek.ToString().ToLower()
             If InStr(sDateMask, "Q" & Mid(DAY_OF_WEEK, 2), CompareMethod.Binary) > 0 Then
                 sDateString = StrConv(sDateString, VbStrConv.ProperCase)
@@ -46,7 +46,7 @@ Partial Public Class Form1
                 sDateMask = Replace(sDateMask, DAY_OF_WEEK, sDateString)
             End If
         ElseIf InStr(sDateMask, DAY_OF_WEEK_ABBR, CompareMethod.Text) > 0 Then
-            dDateFile = DateTime.Parse(sFileDate)
+            dDateFile = DateTime.Parse(sFileDate, New Globalization.CultureInfo("en-GB"))
             sDateString = Mid(dDateFile.DayOfWeek.ToString(), 1, 3).ToLower()
             If InStr(sDateMask, "Q" & Mid(DAY_OF_WEEK_ABBR, 2), CompareMethod.Binary) > 0 Then
                 sDateString = StrConv(sDateString, VbStrConv.ProperCase)
@@ -95,8 +95,8 @@ Partial Public Class Form1
                 sDateMask = Replace(sDateMask, MONTH_OF_YEAR_ABBR, sDateString)
             End If
         ElseIf InStr(sDateMask, MONTH_OF_YEAR_NUM, CompareMethod.Text) > 0 Then
-            ' Only the first xx is replaced, and only if it is lowercase.
-            sDateMask = Replace(sDateMask, MONTH_OF_YEAR_NUM, Mid(sFileDate, 4, 2), 1, 1, CompareMethod.Binary)
+            ' Only the first xx is replaced, in either case.
+            sDateMask = Replace(sDateMask, MONTH_OF_YEAR_NUM, Mid(sFileDate, 4, 2), 1, 1, CompareMethod.Text)
         ElseIf InStr(sDateMask, "x", CompareMethod.Text) > 0 Then
             If Mid(sFileDate, 4, 1) = "0" Then
                 sDateMask = Replace(sDateMask, "x", Mid(sFileDate, 5, 1), 1, -1, CompareMethod.Text)
@@ -211,8 +211,7 @@ Partial Public Class Form1
             ' bound sSimulate already has, or this throws.
             ReDim Preserve sSimulate(nMax, DataGridView1.Rows.Count)
             ReDim Preserve iSimulate(nSimIndex + 1)
-            ' The step's row count is set to the grid's current row count before it is read back.
-            iSimulate(nSimIndex) = DataGridView1.Rows.Count
+            ' The step's row count is the one its snapshot recorded.
             nSimMax = iSimulate(nSimIndex)
             If nSimMax > DataGridView1.Rows.Count Then
                 nSimMax = DataGridView1.Rows.Count

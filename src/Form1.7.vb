@@ -360,7 +360,7 @@ Partial Public Class Form1
                                                 ID3tag.TTAG("TIT2") = sTitle
                                             End If
                                             If sArtist <> "" Then
-                                                ID3tag.TTAG("TPE2") = sArtist
+                                                ID3tag.TTAG("TPE1") = sArtist
                                             End If
                                             If sTrack <> "" Then
                                                 ID3tag.TTAG("TRCK") = sTrack
@@ -435,8 +435,8 @@ Partial Public Class Form1
                         dCreationDate1 = IO.File.GetCreationTime(sNewPath & sOldName)
                         dModifyDate1 = IO.File.GetLastWriteTime(sNewPath & sOldName)
                         If nSimIndex = 0 Then
-                            dCreationDate2 = DateTimePicker1.Value
-                            dModifyDate2 = DateTimePicker2.Value
+                            dCreationDate2 = DateTimePicker2.Value
+                            dModifyDate2 = DateTimePicker1.Value
                         Else
                             dCreationDate2 = CDate(DataGridView1.Rows(nCount).Cells(4).Value)
                             dModifyDate2 = CDate(DataGridView1.Rows(nCount).Cells(5).Value)
@@ -463,8 +463,6 @@ Partial Public Class Form1
 
                 If bContinue Then
 
-                    nSimIndex = 0
-
                     ProgressBar1.Enabled = True
                     ProgressBar1.Visible = True
                     Me.Cursor = Cursors.WaitCursor
@@ -476,8 +474,8 @@ Partial Public Class Form1
                         dCreationDate1 = IO.File.GetCreationTime(sNewPath & sOldName)
                         dModifyDate1 = IO.File.GetLastWriteTime(sNewPath & sOldName)
                         If nSimIndex = 0 Then
-                            dCreationDate2 = DateTimePicker1.Value
-                            dModifyDate2 = DateTimePicker2.Value
+                            dCreationDate2 = DateTimePicker2.Value
+                            dModifyDate2 = DateTimePicker1.Value
                         Else
                             dCreationDate2 = CDate(DataGridView1.Rows(nCount).Cells(4).Value)
                             dModifyDate2 = CDate(DataGridView1.Rows(nCount).Cells(5).Value)
@@ -506,12 +504,12 @@ Partial Public Class Form1
                                 End If
                                 If bContinue Then
                                     If CheckBox17.Checked Then
-                                        IO.File.SetLastWriteTime(sNewPath & sOldName, dCreationDate2)
-                                        DataGridView1.Rows(nCount).Cells(5).Value = dCreationDate2.ToShortDateString & " " & dCreationDate2.ToShortTimeString
+                                        IO.File.SetLastWriteTime(sNewPath & sOldName, dModifyDate2)
+                                        DataGridView1.Rows(nCount).Cells(5).Value = dModifyDate2.ToShortDateString & " " & dModifyDate2.ToShortTimeString
                                     End If
                                     If CheckBox18.Checked Then
-                                        IO.File.SetCreationTime(sNewPath & sOldName, dModifyDate2)
-                                        DataGridView1.Rows(nCount).Cells(4).Value = dModifyDate2.ToShortDateString & " " & dModifyDate2.ToShortTimeString
+                                        IO.File.SetCreationTime(sNewPath & sOldName, dCreationDate2)
+                                        DataGridView1.Rows(nCount).Cells(4).Value = dCreationDate2.ToShortDateString & " " & dCreationDate2.ToShortTimeString
                                     End If
                                     If bReadOnly Then
                                         IO.File.SetAttributes(sNewPath & sOldName, eAttributes Or IO.FileAttributes.ReadOnly)
@@ -555,6 +553,7 @@ Partial Public Class Form1
                         Application.DoEvents()
                     Next
                     ' Clears any pending preview and allows Undo once dates have been applied.
+                    nSimIndex = 0
                     Reset_Simulate()
                     UndoRenameToolStripMenuItem.Enabled = True
 

@@ -243,6 +243,9 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub SelectedFilenameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectedFilenameToolStripMenuItem.Click
 
+        ' With an empty list there is no current row to copy from.
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
+
         Select Case TabControl1.SelectedIndex
             Case 0
                 TextBox1.Text = DataGridView1.CurrentRow.Cells(2).Value

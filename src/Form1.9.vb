@@ -304,7 +304,7 @@ Partial Public Class Form1
                     Case Else   'no match so must be a keyValue pair
                         If (bSettings = True) Then
                             'Split the key value pair
-                            keyValue = readLine.Split("=")
+                            keyValue = readLine.Split(New Char() {"="c}, 2)
 
                             ' Keys are compared case-sensitively. Unknown keys are ignored, so
                             ' settings files that have extra keys still load.
@@ -805,9 +805,8 @@ Partial Public Class Form1
                                 Settings.ListBox8.Items.Add(MyItem)
                                 ' The hex text is turned into the character itself. For example,
                                 ' "00E9|e" becomes ChrW(233) & "|e". Text that is not hex makes
-                                ' Convert.ToInt32 throw. A code above FFFF is outside what ChrW
-                                ' accepts.
-                                sUnicodeArray(index) = ChrW(Convert.ToInt32(keyValue(0), 16)).ToString & "|" & keyValue(1)
+                                ' Convert.ToInt32 throw.
+                                sUnicodeArray(index) = Settings.CodePointText(keyValue(0)) & "|" & keyValue(1)
                                 index += 1
                             End If
                         End If

@@ -212,7 +212,7 @@ Public Class ID3
 
         TTAG("TIT2") = Title
         TTAG("TALB") = Album
-        TTAG("TPE2") = Artist
+        TTAG("TPE1") = Artist
         TTAG("TYER") = Year
         If Track <> "" Then
             TTAG("TRCK") = Track
@@ -436,7 +436,7 @@ Public Class ID3
 
                 ElseIf encoding = 0 Then
                     dataSize = 1
-                    While (Right(descr, 1) <> Chr(0))
+                    While (Right(descr, 1) <> Chr(0)) And dataSize <= Len(frame.info)
                         descr = Mid(frame.info, 1, dataSize)
                         dataSize = dataSize + 1
                     End While
@@ -466,7 +466,7 @@ Public Class ID3
                 ElseIf encoding = 0 Then
                     dataSize = 1
 
-                    While (Right(descr, 1) <> Chr(0))
+                    While (Right(descr, 1) <> Chr(0)) And dataSize <= Len(frame.info)
                         descr = Mid(frame.info, 1, dataSize)
                         dataSize = dataSize + 1
                     End While
@@ -500,7 +500,7 @@ Public Class ID3
 
                 ElseIf encoding = 0 Then
                     dataSize = 4
-                    While (Right(shorDesc, 1) <> Chr(0))
+                    While (Right(shorDesc, 1) <> Chr(0)) And dataSize <= Len(frame.info)
                         shorDesc = Mid(frame.info, 4, dataSize - 3)
                         dataSize = dataSize + 1
                     End While
@@ -534,7 +534,7 @@ Public Class ID3
 
                 ElseIf encoding = 0 Then
                     dataSize = 4
-                    While (Right(shorDesc, 1) <> Chr(0))
+                    While (Right(shorDesc, 1) <> Chr(0)) And dataSize <= Len(frame.info)
                         shorDesc = Mid(frame.info, 4, dataSize - 3)
                         dataSize = dataSize + 1
                     End While
@@ -873,7 +873,8 @@ Public Class ID3
                 End If
 
             Catch ex As Exception
-                My.Computer.FileSystem.CopyFile(Filename & "." & sLevel3Date & ".bak", Filename)
+                FileClose(1) ' the new file may still be open when the write failed
+                My.Computer.FileSystem.CopyFile(Filename & "." & sLevel3Date & ".bak", Filename, True)
                 My.Computer.FileSystem.DeleteFile(Filename & "." & sLevel3Date & ".bak")
                 MessageBox.Show("Problem saving tag.  Original file retained.", Form1.sTagCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End Try
@@ -943,7 +944,8 @@ Public Class ID3
                     End If
 
                 Catch ex As Exception
-                    My.Computer.FileSystem.CopyFile(Filename & "." & sLevel3Date & ".bak", Filename)
+                    FileClose(1) ' the new file may still be open when the write failed
+                    My.Computer.FileSystem.CopyFile(Filename & "." & sLevel3Date & ".bak", Filename, True)
                     My.Computer.FileSystem.DeleteFile(Filename & "." & sLevel3Date & ".bak")
                     MessageBox.Show("Problem removing tag.  Original file retained.", Form1.sTagCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End Try
@@ -974,7 +976,8 @@ Public Class ID3
                         End If
 
                     Catch ex As Exception
-                        My.Computer.FileSystem.CopyFile(Filename & "." & sLevel3Date & ".bak", Filename)
+                        FileClose(1) ' the new file may still be open when the write failed
+                        My.Computer.FileSystem.CopyFile(Filename & "." & sLevel3Date & ".bak", Filename, True)
                         My.Computer.FileSystem.DeleteFile(Filename & "." & sLevel3Date & ".bak")
                         MessageBox.Show("Problem removing tag.  Original file retained.", Form1.sTagCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End Try
@@ -1120,6 +1123,7 @@ Public Class ID3
                     nBitRates = nBitRates4
                 End If
             ElseIf (output = "00") Then 'MPEG version 2.5
+                nBitRates = nBitRates5 ' Layer 3 only, with the MPEG 2 rates
             Else
                 nBitRates = nBitRates1
 
@@ -1570,8 +1574,8 @@ Public Class ID3
     End Function
     Public Function GetArtist() As String Implements ID3Parser.GetArtist
         Dim tmp As String
-        tmp = TTAG("TPE2")
-        If tmp = "" Then tmp = TTAG("TP2")
+        tmp = TTAG("TPE1")
+        If tmp = "" Then tmp = TTAG("TP1")
 
         GetArtist = tmp
     End Function

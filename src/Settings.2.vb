@@ -480,7 +480,7 @@ Partial Public Class Settings
             s = Replace(sArray(0), sHT, "")
             ' The edited entry is read back from the list and its hex key decoded, so the preview
             ' matches what was stored.
-            Label20.Text = ChrW(Convert.ToInt32(s, 16))
+            Label20.Text = CodePointText(s)
             Label21.Text = sArray(1)
         End If
     End Sub
@@ -549,7 +549,7 @@ Partial Public Class Settings
                 If bValid Then
                     ' The preview shows the decoded character next to its ANSI replacement before
                     ' the entry is added.
-                    Label20.Text = ChrW(Convert.ToInt32(sArray(0), 16))
+                    Label20.Text = CodePointText(sArray(0))
                     Label21.Text = sArray(1)
                     sTemp2 = sArray(0)
                     If sArray(0).Length < 16 Then sTemp2 = sTemp2 & sHT
@@ -571,7 +571,7 @@ Partial Public Class Settings
             Input2.TextBox1.Text = sArray(1)
             Input2.ShowDialog()
             If Input2.bValid Then
-                Label20.Text = ChrW(Convert.ToInt32(sArray(0), 16))
+                Label20.Text = CodePointText(sArray(0))
                 Label21.Text = sArray(1)
                 bValid = True
                 If bValid Then
@@ -639,10 +639,10 @@ Partial Public Class Settings
             If sArray(i) <> "" Then
                 sTemp = Split(sArray(i), "|")
                 ' Default entries hold the character itself, which is stored here as uppercase hex
-                ' with no leading zeros; "A" gives AscW 65 and then "41". Padding is measured on
-                ' the source character, not on the hex text, so a single character always gets two
+                ' with no leading zeros; "A" gives 65 and then "41". Padding is measured on the
+                ' source character, not on the hex text, so a single character always gets two
                 ' sHT.
-                s = Hex(AscW(sTemp(0)))
+                s = CodePointHex(sTemp(0))
                 If sTemp(0).Length < 16 Then s = s & sHT
                 If sTemp(0).Length < 8 Then s = s & sHT
                 s = s & "|" & sTemp(1)

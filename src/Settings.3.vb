@@ -62,11 +62,10 @@ Partial Public Class Settings
         Dim sChar As String
         If ListBox8.SelectedIndex >= 0 Then
             ' Items have the form "hex code|description", and sHT is removed from the code part
-            ' before parsing. For example, "00E9|..." parses as base 16 to 233 and shows "é". ChrW
-            ' accepts values only up to FFFF, so a larger code throws.
+            ' before parsing. For example, "00E9|..." parses as base 16 to 233 and shows "é".
             sProcess = Split(ListBox8.Items(ListBox8.SelectedIndex), "|")
             sChar = Replace(sProcess(0), sHT, "")
-            Label20.Text = ChrW(Convert.ToInt32(sChar, 16))
+            Label20.Text = CodePointText(sChar)
             Label21.Text = sProcess(1)
         End If
     End Sub
@@ -268,7 +267,8 @@ Partial Public Class Settings
 
     ''' <summary>
     ''' KeyDown arrives before the list moves its selection, so the target index is computed here.
-    ''' It is clamped to 0..Count-1 so the labels show the item the selection moves to.
+    ''' It is clamped to 0..Count-1 so the labels show the item the selection moves to. An empty
+    ''' list shows nothing.
     ''' </summary>
     Private Sub ListBox8_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListBox8.KeyDown
         Dim iIndex As Integer = 0
@@ -285,10 +285,10 @@ Partial Public Class Settings
             If iIndex < 0 Then iIndex = 0
             bShift = True
         End If
-        If bShift Then
+        If bShift And ListBox8.Items.Count > 0 Then
             sProcess = Split(ListBox8.Items(iIndex), "|")
             sChar = Replace(sProcess(0), sHT, "")
-            Label20.Text = ChrW(Convert.ToInt32(sChar, 16))
+            Label20.Text = CodePointText(sChar)
             Label21.Text = sProcess(1)
         End If
     End Sub

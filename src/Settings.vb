@@ -180,6 +180,22 @@ Partial Public Class Settings
         Form1.Load_sSubstArray(sArray)
     End Sub
 
+    ''' <summary>
+    ''' The character for a hex code point from the Unicode list. A code above FFFF is a pair of
+    ''' UTF-16 characters.
+    ''' </summary>
+    Public Function CodePointText(ByVal sHex As String) As String
+        Dim nCode As Integer = Convert.ToInt32(sHex, 16)
+        Return If(nCode > &HFFFF, Char.ConvertFromUtf32(nCode), ChrW(nCode))
+    End Function
+
+    ''' <summary>
+    ''' The hex code point of the first character, or surrogate pair, of a Unicode list entry.
+    ''' </summary>
+    Public Function CodePointHex(ByVal sText As String) As String
+        Return Hex(If(Char.IsSurrogatePair(sText, 0), Char.ConvertToUtf32(sText, 0), AscW(sText)))
+    End Function
+
     Private Sub Save_Unicode()
         Dim nItemNo As Integer = 0
         Dim sSplitStr(2) As String
@@ -188,11 +204,10 @@ Partial Public Class Settings
 
         For nItemNo = 0 To ListBox8.Items.Count - 1
             ' The left part must be hexadecimal digits. Convert.ToInt32 throws FormatException
-            ' otherwise, and ChrW throws for values above FFFF. For example, "00E9|..." is parsed
-            ' as 233 and saved as "é|...".
+            ' otherwise. For example, "00E9|..." is parsed as 233 and saved as "é|...".
             sSplitStr = Split(ListBox8.Items(nItemNo), "|")
             sItem = Replace(sSplitStr(0), sHT, "")
-            sItem = ChrW(Convert.ToInt32(sItem, 16))
+            sItem = CodePointText(sItem)
             sItem = sItem & "|" & sSplitStr(1)
             sArray(nItemNo) = sItem
         Next

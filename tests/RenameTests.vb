@@ -134,12 +134,19 @@ Public Class RenameTests
     End Function
 
     <Fact>
-    Public Sub RegExThatChangesNothingKeepsTheExtensionOnce()
+    Public Sub RegExKeepsTheExtensionOnceAndSplitsCamelCase()
         Assert.Equal({"a.txt"}, Simulated("a.txt", Sub(oForm)
                                                       oForm.CheckBox4.Checked = True
                                                       oForm.ComboBox5.Text = "a"
                                                       oForm.ComboBox6.Text = "a"
                                                   End Sub))
+        ' The third default search and replace pair, which needs case to count.
+        Assert.Equal({"my_File.txt"}, Simulated("myFile.txt", Sub(oForm)
+                                                                 oForm.CheckBox4.Checked = True
+                                                                 oForm.CheckBox2.Checked = False
+                                                                 oForm.ComboBox5.Text = CStr(oForm.ComboBox5.Items(2))
+                                                                 oForm.ComboBox6.Text = CStr(oForm.ComboBox6.Items(2))
+                                                             End Sub))
     End Sub
 
     <Fact>
@@ -152,15 +159,50 @@ Public Class RenameTests
                                                                End Sub))
     End Sub
 
+    Private Function Templates(ByVal sOld As String, ByVal sNew As String) As Action(Of Form1)
+        Return Sub(oForm)
+                   oForm.CheckBox1.Checked = True
+                   oForm.ComboBox7.Text = sOld
+                   oForm.ComboBox8.Text = sNew
+               End Sub
+    End Function
+
     <Fact>
     Public Sub DatesAreReformattedWhereverTheyStand()
-        Dim job As Action(Of Form1) = Sub(oForm)
-                                          oForm.CheckBox1.Checked = True
-                                          oForm.ComboBox7.Text = "dd Mmmm yyyy"
-                                          oForm.ComboBox8.Text = "dd-mm-yyyy"
-                                      End Sub
+        Dim job As Action(Of Form1) = Templates("dd Mmmm yyyy", "dd-mm-yyyy")
         Assert.Equal({"14-02-2025.txt"}, Simulated("14 February 2025.txt", job))
         Assert.Equal({"Party 17-05-2024.txt"}, Simulated("Party 17 May 2024.txt", job))
+        ' Text after the last date letter, a separator before a last letter, a month at the end.
+        Assert.Equal({"2024.05.17.txt"}, Simulated("17-05-2024 Final.txt", Templates("dd-mm-yyyy Final", "yyyy.mm.dd")))
+        Assert.Equal({"7.05.2024.txt"}, Simulated("2024-05-7.txt", Templates("yyyy-mm-d", "d.mm.yyyy")))
+        Assert.Equal({"12 2024.txt"}, Simulated("2024-12.txt", Templates("yyyy-m", "mm yyyy")))
+        ' The weekday is worked out from the day-first parts whatever the culture.
+        Ui.Run(Sub()
+                   Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+                   Dim oForm As Form1 = Ui.StartWithFiles(Ui.NewFolder(), "17-05-2024.txt")
+                   Templates("dd-mm-yyyy", "Dddd dd-mm-yyyy")(oForm)
+                   oForm.Button3.PerformClick()
+                   Assert.Equal({"Friday 17-05-2024.txt"}, Names(oForm))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub InsertPutsApostrophesNumbersAndDatesInTheirPlace()
+        Assert.Equal({"can't stop canteen.txt"}, Simulated("cant stop canteen.txt", Sub(oForm)
+                                                                                       oForm.TabControl1.SelectedIndex = 2
+                                                                                       oForm.CheckBox11.Checked = True
+                                                                                   End Sub))
+        Assert.Equal({" 1 ab.txt"}, Simulated("ab.txt", Sub(oForm)
+                                                            oForm.TabControl1.SelectedIndex = 2
+                                                            oForm.CheckBox3.Checked = True
+                                                            oForm.NumericUpDown6.Value = -10
+                                                        End Sub))
+        Assert.Equal({"2024-03-09a.txt"}, Simulated("a.txt", Sub(oForm)
+                                                                 File.SetLastWriteTime(CStr(oForm.DataGridView1.Rows(0).Cells(3).Value) & "a.txt", New DateTime(2024, 3, 9))
+                                                                 oForm.TabControl1.SelectedIndex = 2
+                                                                 oForm.CheckBox7.Checked = True
+                                                                 oForm.ComboBox1.Text = "yyyy-MM-dd"
+                                                             End Sub))
     End Sub
 
     <Fact>
@@ -219,6 +261,25 @@ Public Class RenameTests
     End Sub
 
     <Fact>
+    Public Sub EditingStopsAtTheUndoLimit()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   Ui.WriteSettings(sFolder, "EnableFilenameEdit=Checked")
+                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "a.txt")
+                   MyProject.Forms.Settings.CheckBox3.Checked = False
+                   For i As Integer = 1 To oForm.nUndoMax
+                       EditFirstName(oForm, "n" & i)
+                       oForm.Button14.PerformClick()
+                   Next
+                   oForm.Button14.PerformClick()
+                   oForm.DataGridView1.CurrentCell = oForm.DataGridView1.Rows(0).Cells(2)
+                   Dialogs.Raise(oForm.DataGridView1, "CellDoubleClick", New DataGridViewCellEventArgs(2, 0))
+                   Assert.Null(oForm.DataGridView1.EditingControl)
+                   Assert.Equal({"n" & oForm.nUndoMax & ".txt"}, Names(oForm))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub UndoAfterEditingANameRestoresItAndKeepsTheDates()
         Ui.Run(Sub()
                    Dim sFolder As String = Ui.NewFolder()
@@ -242,6 +303,35 @@ Public Class RenameTests
                    oForm.AddFilesToolStripMenuItem.PerformClick()
                    Assert.Equal({"d.txt"}, Names(oForm))
                    Assert.Equal(sFolder, oForm.DataGridView1.Rows(0).Cells(3).Value)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UndoSimulateLeavesRowsAddedAfterTheStep()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   File.WriteAllText(sFolder & "d.txt", "")
+                   Dim oForm As Form1 = Ui.StartWithFiles(sFolder, "a_1.txt")
+                   oForm.TextBox1.Text = "_"
+                   oForm.TextBox2.Text = "-"
+                   oForm.Button3.PerformClick()
+                   Dialogs.ChooseFile(sFolder.Replace("\", "/") & "d.txt")
+                   oForm.AddFilesToolStripMenuItem.PerformClick()
+                   Dim sDate As String = CStr(oForm.DataGridView1.Rows(1).Cells(5).Value)
+                   oForm.Button4.PerformClick()
+                   Assert.Equal({"a_1.txt", "d.txt"}, Names(oForm))
+                   Assert.Equal(sDate, CStr(oForm.DataGridView1.Rows(1).Cells(5).Value))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EditMenuCopiesNothingFromAnEmptyList()
+        Ui.Run(Sub()
+                   Ui.NewFolder()
+                   Dim oForm As Form1 = Ui.StartForm1()
+                   oForm.CopySelectedFilenameToolStripMenuItem.PerformClick()
+                   oForm.SelectedFilenameToolStripMenuItem.PerformClick()
+                   Assert.Equal("", oForm.TextBox1.Text)
                End Sub)
     End Sub
 

@@ -72,7 +72,7 @@ Public Class SettingsTests
                                          AddSubstitute(oSettings, "OK")
                                          oSettings.TabControl1.SelectedTab = oSettings.TabPage15
                                          Dialogs.WhenModal(Sub(oAdd)
-                                                               DirectCast(oAdd, Dialog1).TextBox1.Text = "E9"
+                                                               DirectCast(oAdd, Dialog1).TextBox1.Text = "1F600"
                                                                DirectCast(oAdd, Dialog1).TextBox2.Text = "e"
                                                                Dialogs.ClickButton(oAdd, "OK")
                                                            End Sub)
@@ -88,7 +88,7 @@ Public Class SettingsTests
                    Assert.True(MyProject.Forms.Settings.RadioButton5.Checked)
                    InSettings(oForm, Sub(oSettings) oSettings.OK_Button.PerformClick())
                    Assert.Contains("zz|y", oForm.sSubstArray)
-                   Assert.Contains(ChrW(&HE9) & "|e", oForm.sUnicodeArray)
+                   Assert.Contains(Char.ConvertFromUtf32(&H1F600) & "|e", oForm.sUnicodeArray)
                End Sub)
     End Sub
 
@@ -118,7 +118,7 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub DoubleClickOnAScrolledListEditsTheEntryUnderThePointer()
+    Public Sub UnicodeListTakesDoubleClicksWhenScrolledAndArrowKeysWhenEmpty()
         Ui.Run(Sub()
                    Ui.NewFolder()
                    Dim oForm As Form1 = Ui.StartForm1()
@@ -135,6 +135,9 @@ Public Class SettingsTests
                                                            End Sub)
                                          Dialogs.Raise(oList, "MouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 2 * oList.ItemHeight + 1, 0))
                                          Assert.Contains(" " & Split(CStr(oList.Items(7)), vbTab)(0) & " ", sEdited)
+                                         oList.Items.Clear()
+                                         Dialogs.Raise(oList, "KeyDown", New KeyEventArgs(Keys.Down))
+                                         Dialogs.Raise(oList, "KeyDown", New KeyEventArgs(Keys.Up))
                                          oSettings.Cancel_Button.PerformClick()
                                      End Sub)
                End Sub)

@@ -30,7 +30,7 @@ Public Class TagTests
                    oForm.TextBox7.Text = "Note"
                    oForm.Button5.PerformClick()
                    Dim oID3 As ID3 = ReadTag(sFolder & "07 Band - Song.mp3")
-                   Assert.Equal({"Song", "Band", "07", "Note"}, {oID3.GetTitle, oID3.GetArtist, oID3.GetTrack, oID3.GetComment})
+                   Assert.Equal({"Song", "Band", "07", "Note"}, {oID3.GetTitle, oID3.TTAG("TPE1"), oID3.GetTrack, oID3.GetComment})
                    Assert.Equal("eng", oID3.COMMLanguage(0))
                    Dim bFile() As Byte = File.ReadAllBytes(sFolder & "07 Band - Song.mp3")
                    Assert.Equal(Mp3.Audio(), bFile.Skip(bFile.Length - Mp3.Audio().Length))
@@ -38,6 +38,9 @@ Public Class TagTests
                    oForm.CheckBox10.Checked = False
                    oForm.CheckBox9.Checked = True
                    oForm.ComboBox2.Text = "%title% by %artist%"
+                   oForm.Button3.PerformClick()
+                   oForm.Button4.PerformClick()
+                   Assert.Equal("07 Band - Song.mp3", oForm.DataGridView1.Rows(0).Cells(2).Value)
                    oForm.Button3.PerformClick()
                    oForm.Button5.PerformClick()
                    Assert.True(File.Exists(sFolder & "Song by Band.mp3"))
@@ -79,8 +82,8 @@ Public Class TagTests
         Ui.Run(Sub()
                    Dim sFolder As String = Ui.NewFolder()
                    Dim sLong As String = New String("x"c, 300)
-                   File.WriteAllBytes(sFolder & "v22.mp3", Mp3.V2Tag(2, "TT2", sLong, "TP2", "Artist").Concat(Mp3.Audio()).ToArray())
-                   File.WriteAllBytes(sFolder & "v24.mp3", Mp3.V2Tag(4, "TIT2", sLong, "TPE2", "Artist").Concat(Mp3.Audio()).ToArray())
+                   File.WriteAllBytes(sFolder & "v22.mp3", Mp3.V2Tag(2, "TT2", sLong, "TP1", "Artist", "TP2", "Band").Concat(Mp3.Audio()).ToArray())
+                   File.WriteAllBytes(sFolder & "v24.mp3", Mp3.V2Tag(4, "TIT2", sLong, "TPE1", "Artist", "TPE2", "Band").Concat(Mp3.Audio()).ToArray())
                    For Each sFile As String In {"v22.mp3", "v24.mp3"}
                        Dim oID3 As ID3 = ReadTag(sFolder & sFile)
                        Assert.Equal({sLong, "Artist"}, {oID3.GetTitle, oID3.GetArtist})
@@ -99,6 +102,19 @@ Public Class TagTests
                    oID3.Filename = sFolder & "none.mp3"
                    oID3.GetId3()
                    Assert.Equal("", oID3.TagVersion & "")
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RenamingFromTagsLeavesOutReservedCharacters()
+        Ui.Run(Sub()
+                   Dim sFolder As String = Ui.NewFolder()
+                   File.WriteAllBytes(sFolder & "one.mp3", Mp3.V2Tag(3, "TIT2", "AC/DC: Live").Concat(Mp3.Audio()).ToArray())
+                   Dim oForm As Form1 = StartOnTagTab(sFolder & "one.mp3")
+                   oForm.CheckBox9.Checked = True
+                   oForm.ComboBox2.Text = "%title%"
+                   oForm.Button3.PerformClick()
+                   Assert.Equal("ACDC Live.mp3", oForm.DataGridView1.Rows(0).Cells(2).Value)
                End Sub)
     End Sub
 
