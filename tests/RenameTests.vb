@@ -159,6 +159,9 @@ Public Class RenameTests
                                                                End Sub))
     End Sub
 
+    ''' <summary>
+    ''' Sets up the Replace tab's date mode with the old and new templates.
+    ''' </summary>
     Private Function Templates(ByVal sOld As String, ByVal sNew As String) As Action(Of Form1)
         Return Sub(oForm)
                    oForm.CheckBox1.Checked = True
