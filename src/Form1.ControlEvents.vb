@@ -261,16 +261,16 @@ Partial Public Class Form1
 
     Private Sub NumericUpDown7_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown7.ValueChanged
         ' Zero is skipped. The value jumps to the opposite side of the last sign stored in
-        ' nValue7, so stepping down from 1 lands on -1 and stepping up from -1 lands on 1. Setting
+        ' nUpDown7Sign, so stepping down from 1 lands on -1 and stepping up from -1 lands on 1. Setting
         ' Value here raises this event again with a non-zero value, so the menus below get rebuilt
         ' twice.
         If NumericUpDown7.Value = 0 Then
-            If nValue7 = 1 Then
+            If nUpDown7Sign = 1 Then
                 NumericUpDown7.Value = -1
             Else
                 NumericUpDown7.Value = 1
             End If
-            nValue7 = NumericUpDown7.Value
+            nUpDown7Sign = NumericUpDown7.Value
         End If
 
         If CheckBox7.Checked = True Then
@@ -311,25 +311,25 @@ Partial Public Class Form1
 
     Private Sub NumericUpDown6_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown6.ValueChanged
         If NumericUpDown6.Value = 0 Then
-            ' Same zero skip as NumericUpDown7, remembered in nValue6.
-            If nValue6 = 1 Then
+            ' Same zero skip as NumericUpDown7, remembered in nUpDown6Sign.
+            If nUpDown6Sign = 1 Then
                 NumericUpDown6.Value = -1
             Else
                 NumericUpDown6.Value = 1
             End If
-            nValue6 = NumericUpDown6.Value
+            nUpDown6Sign = NumericUpDown6.Value
         End If
     End Sub
 
     Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged
         If NumericUpDown1.Value = 0 Then
-            ' Same zero skip as NumericUpDown7, remembered in nValue1.
-            If nValue1 = 1 Then
+            ' Same zero skip as NumericUpDown7, remembered in nUpDown1Sign.
+            If nUpDown1Sign = 1 Then
                 NumericUpDown1.Value = -1
             Else
                 NumericUpDown1.Value = 1
             End If
-            nValue1 = NumericUpDown1.Value
+            nUpDown1Sign = NumericUpDown1.Value
         End If
 
     End Sub

@@ -17,9 +17,9 @@ Partial Public Class Form1
     Public bProgress As Boolean = False 'boolean to show rename/tag write is in progress
 
     'generic values
-    Public nValue1 As Integer = 1
-    Public nValue6 As Integer = 1
-    Public nValue7 As Integer = 1
+    Public nUpDown1Sign As Integer = 1
+    Public nUpDown6Sign As Integer = 1
+    Public nUpDown7Sign As Integer = 1
     Public nInc As Integer = 0
 
 
@@ -204,11 +204,11 @@ Partial Public Class Form1
     Private bDoScrollBar As Boolean = True      'Scrollbar visible if True
 
     'Alt key flag
-    Private bAltFlag As Object = False  'used to detect when alt has been pressed
+    Private bAltFlag As Boolean = False  'used to detect when alt has been pressed
     ''' <summary>
-    ''' 18 is the key code Windows Forms reports for Alt (Keys.Menu) in KeyCode and KeyValue.
+    ''' Keys.Menu is the key code Windows Forms reports for Alt in KeyCode and KeyValue.
     ''' </summary>
-    Private nAlt As Integer = 18    'Alt key value
+    Private nAlt As Integer = Keys.Menu    'Alt key value
 
     'Disk File Attributes
     Private sAttributes As String = ""      ' attributes for a file

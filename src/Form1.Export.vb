@@ -383,11 +383,11 @@ Partial Public Class Form1
 
 
     ''' <summary>
-    ''' columCount must be set first and fit in an Integer. The export reads columns 0, 2 and 3, so
-    ''' at least four columns are needed.
+    ''' nColumnCount must be set first and fit in an Integer. The export reads columns 0, 2 and 3,
+    ''' so at least four columns are needed.
     ''' </summary>
     Private Sub InitializeDataGridView()
-        DataGridView1.ColumnCount = CInt(columCount)
+        DataGridView1.ColumnCount = CInt(nColumnCount)
         DataGridView1.ColumnHeadersVisible = True
         DataGridView1.RowHeadersVisible = True
         Dim columnHeaderStyle As New DataGridViewCellStyle

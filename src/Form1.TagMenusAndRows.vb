@@ -381,7 +381,7 @@ Partial Public Class Form1
     End Sub
     Private Sub DataGridView1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown
         'intercept deletion key here and update as required
-        If e.KeyValue = 46 Then   'delete key
+        If e.KeyValue = Keys.Delete Then
             ' Handled = False lets the grid carry out its own row deletion. Deletion is refused
             ' while nSimIndex is not 0.
             If DataGridView1.RowCount > 0 And nSimIndex = 0 Then

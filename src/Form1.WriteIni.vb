@@ -387,20 +387,20 @@ Partial Public Class Form1
     End Sub
 
     Private Sub UndoRenameToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UndoRenameToolStripMenuItem.Click
-        Dim v1 As String, n As Integer, v2 As String, v3 As String
+        Dim sOldName As String, n As Integer, sNewName As String, sPath As String
 
         For n = 0 To DataGridView1.Rows.Count - 1
             ' The current name must be read before the cell is overwritten with the old one on the
             ' next lines.
-            v2 = DataGridView1.Rows(n).Cells(2).Value
+            sNewName = DataGridView1.Rows(n).Cells(2).Value
             ' sSimulate(0, n) holds the pre-rename name of row n, so its second dimension must
             ' cover every grid row.
-            v1 = sSimulate(0, n)
+            sOldName = sSimulate(0, n)
             DataGridView1.Rows(n).Cells(2).Value = sSimulate(0, n) 'load cell with old name
-            v3 = DataGridView1.Rows(n).Cells(3).Value
+            sPath = DataGridView1.Rows(n).Cells(3).Value
             ' The path cell is joined straight to the name, so it must end with a separator. Only
             ' rows whose name changed are renamed back.
-            If v2 <> v1 Then FileSystem.Rename(v3 & v2, v3 & v1) 'renames the actual file
+            If sNewName <> sOldName Then FileSystem.Rename(sPath & sNewName, sPath & sOldName) 'renames the actual file
         Next
 
         ' Disabled so the same undo cannot be applied twice to names that are already restored.

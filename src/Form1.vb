@@ -221,7 +221,7 @@ Partial Public Class Form1
     Private iTagImage As Image
     Private bPageOrientation As Boolean
     ' printing
-    Public columCount As Long
+    Public nColumnCount As Long
     Public HeaderS As String
     Public row As String
     Private oStringFormat, oStringFormatComboBox As StringFormat

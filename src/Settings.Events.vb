@@ -6,8 +6,8 @@ Partial Public Class Settings
     Public sSpace As String = "{space}"
     Dim sHT As String = vbTab
     Private nTemplateNo As Integer
-    Private bAltFlag As Object = False
-    Private nAlt As Integer = 18
+    Private bAltFlag As Boolean = False
+    Private nAlt As Integer = Keys.Menu
 
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents CheckBox8 As System.Windows.Forms.CheckBox
