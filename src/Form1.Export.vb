@@ -433,9 +433,5 @@ Partial Public Class Form1
         NewPage = True
         nRowPos = 0
     End Sub
-#Region " Windows Form Designer generated code "
-
-
-#End Region
 
 End Class

@@ -20,18 +20,18 @@ Partial Public Class Form1
         Dim keyValue(2) As String
 
         'set flags to false
-        Dim bSettings As Boolean = 0
-        Dim Apos As Boolean = 0
-        Dim T1 As Boolean = 0
-        Dim T2 As Boolean = 0
-        Dim T3 As Boolean = 0
-        Dim T4 As Boolean = 0
-        Dim T5 As Boolean = 0
-        Dim Word As Boolean = 0
-        Dim Upper2 As Boolean = 0
-        Dim Upper1 As Boolean = 0
-        Dim Subst As Boolean = 0
-        Dim Unicode As Boolean = 0
+        Dim bSettings As Boolean = False
+        Dim bApostrophes As Boolean = False
+        Dim bTemplates1 As Boolean = False
+        Dim bTemplates2 As Boolean = False
+        Dim bTemplates3 As Boolean = False
+        Dim bTemplates4 As Boolean = False
+        Dim bTemplates5 As Boolean = False
+        Dim bWordCase As Boolean = False
+        Dim bCaseWords As Boolean = False
+        Dim bCamelChars As Boolean = False
+        Dim bSubstList As Boolean = False
+        Dim bUnicodeList As Boolean = False
 
         'set up the array index to a zero value
         Dim index As Integer = 0
@@ -86,17 +86,17 @@ Partial Public Class Form1
                     ' because [settings] lines fill no list.
                     Case "[settings]"
                         bSettings = True
-                        Apos = False
-                        T1 = False
-                        T2 = False
-                        T3 = False
-                        T4 = False
-                        T5 = False
-                        Word = False
-                        Upper2 = False
-                        Upper1 = False
-                        Subst = False
-                        Unicode = False
+                        bApostrophes = False
+                        bTemplates1 = False
+                        bTemplates2 = False
+                        bTemplates3 = False
+                        bTemplates4 = False
+                        bTemplates5 = False
+                        bWordCase = False
+                        bCaseWords = False
+                        bCamelChars = False
+                        bSubstList = False
+                        bUnicodeList = False
 
                     Case "[apostrophes]"
                         ' The index restarts at 0 for each list section. If a section appears
@@ -104,17 +104,17 @@ Partial Public Class Form1
                         ' first ReDim Preserve cuts the array back to one element.
                         index = 0
                         bSettings = False
-                        Apos = True
-                        T1 = False
-                        T2 = False
-                        T3 = False
-                        T4 = False
-                        T5 = False
-                        Word = False
-                        Upper2 = False
-                        Upper1 = False
-                        Subst = False
-                        Unicode = False
+                        bApostrophes = True
+                        bTemplates1 = False
+                        bTemplates2 = False
+                        bTemplates3 = False
+                        bTemplates4 = False
+                        bTemplates5 = False
+                        bWordCase = False
+                        bCaseWords = False
+                        bCamelChars = False
+                        bSubstList = False
+                        bUnicodeList = False
 
                         'If the setting to save the apostrophe list is turned on, the arrays are allowed to load up and clear the committed apostrophes.
                         If Settings.CheckBox39.Checked Then Settings.ListBox1.Items.Clear()
@@ -122,17 +122,17 @@ Partial Public Class Form1
                     Case "[templates1]"
                         index = 0
                         bSettings = False
-                        Apos = False
-                        T1 = True
-                        T2 = False
-                        T3 = False
-                        T4 = False
-                        T5 = False
-                        Word = False
-                        Upper2 = False
-                        Upper1 = False
-                        Subst = False
-                        Unicode = False
+                        bApostrophes = False
+                        bTemplates1 = True
+                        bTemplates2 = False
+                        bTemplates3 = False
+                        bTemplates4 = False
+                        bTemplates5 = False
+                        bWordCase = False
+                        bCaseWords = False
+                        bCamelChars = False
+                        bSubstList = False
+                        bUnicodeList = False
 
                         'If the setting in the .exe to save templates is turned on, the arrays are allowed to load up and clear the comitted templates.
                         If Settings.CheckBox42.Checked Then Settings.ListBox2.Items.Clear()
@@ -140,17 +140,17 @@ Partial Public Class Form1
                     Case "[templates2]"
                         index = 0
                         bSettings = False
-                        Apos = False
-                        T1 = False
-                        T2 = True
-                        T3 = False
-                        T4 = False
-                        T5 = False
-                        Word = False
-                        Upper2 = False
-                        Upper1 = False
-                        Subst = False
-                        Unicode = False
+                        bApostrophes = False
+                        bTemplates1 = False
+                        bTemplates2 = True
+                        bTemplates3 = False
+                        bTemplates4 = False
+                        bTemplates5 = False
+                        bWordCase = False
+                        bCaseWords = False
+                        bCamelChars = False
+                        bSubstList = False
+                        bUnicodeList = False
 
                         'If the setting in the .exe to save templates is turned on, the arrays are allowed to load up and clear the comitted templates.
                         If Settings.CheckBox42.Checked Then Settings.ListBox2.Items.Clear()
@@ -158,17 +158,17 @@ Partial Public Class Form1
                     Case "[templates3]"
                         index = 0
                         bSettings = False
-                        Apos = False
-                        T1 = False
-                        T2 = False
-                        T3 = True
-                        T4 = False
-                        T5 = False
-                        Word = False
-                        Upper2 = False
-                        Upper1 = False
-                        Subst = False
-                        Unicode = False
+                        bApostrophes = False
+                        bTemplates1 = False
+                        bTemplates2 = False
+                        bTemplates3 = True
+                        bTemplates4 = False
+                        bTemplates5 = False
+                        bWordCase = False
+                        bCaseWords = False
+                        bCamelChars = False
+                        bSubstList = False
+                        bUnicodeList = False
 
                         'If the setting in the .exe to save templates is turned on, the arrays are allowed to load up and clear the comitted templates.
                         If Settings.CheckBox42.Checked Then Settings.ListBox2.Items.Clear()
@@ -176,17 +176,17 @@ Partial Public Class Form1
                     Case "[templates4]"
                         index = 0
                         bSettings = False
-                        Apos = False
-                        T1 = False
-                        T2 = False
-                        T3 = False
-                        T4 = True
-                        T5 = False
-                        Word = False
-                        Upper2 = False
-                        Upper1 = False
-                        Subst = False
-                        Unicode = False
+                        bApostrophes = False
+                        bTemplates1 = False
+                        bTemplates2 = False
+                        bTemplates3 = False
+                        bTemplates4 = True
+                        bTemplates5 = False
+                        bWordCase = False
+                        bCaseWords = False
+                        bCamelChars = False
+                        bSubstList = False
+                        bUnicodeList = False
 
                         'If the setting in the .exe to save templates is turned on, the arrays are allowed to load up and clear the comitted templates.
                         If Settings.CheckBox42.Checked Then Settings.ListBox2.Items.Clear()
@@ -194,17 +194,17 @@ Partial Public Class Form1
                     Case "[templates5]"
                         index = 0
                         bSettings = False
-                        Apos = False
-                        T1 = False
-                        T2 = False
-                        T3 = False
-                        T4 = False
-                        T5 = True
-                        Word = False
-                        Upper2 = False
-                        Upper1 = False
-                        Subst = False
-                        Unicode = False
+                        bApostrophes = False
+                        bTemplates1 = False
+                        bTemplates2 = False
+                        bTemplates3 = False
+                        bTemplates4 = False
+                        bTemplates5 = True
+                        bWordCase = False
+                        bCaseWords = False
+                        bCamelChars = False
+                        bSubstList = False
+                        bUnicodeList = False
 
                         'If the setting in the .exe to save templates is turned on, the arrays are allowed to load up and clear the comitted templates.
                         If Settings.CheckBox42.Checked Then Settings.ListBox2.Items.Clear()
@@ -212,17 +212,17 @@ Partial Public Class Form1
                     Case "[wordcase]"
                         index = 0
                         bSettings = False
-                        Apos = False
-                        T1 = False
-                        T2 = False
-                        T3 = False
-                        T4 = False
-                        T5 = False
-                        Word = True
-                        Upper2 = False
-                        Upper1 = False
-                        Subst = False
-                        Unicode = False
+                        bApostrophes = False
+                        bTemplates1 = False
+                        bTemplates2 = False
+                        bTemplates3 = False
+                        bTemplates4 = False
+                        bTemplates5 = False
+                        bWordCase = True
+                        bCaseWords = False
+                        bCamelChars = False
+                        bSubstList = False
+                        bUnicodeList = False
 
                         'If the setting in the .exe to save WordCases is turned on, the arrays are allowed to load up and clear the comitted templates.
                         If Settings.CheckBox59.Checked Then Settings.ListBox7.Items.Clear()
@@ -230,17 +230,17 @@ Partial Public Class Form1
                     Case "[casewords]" 'Used to store the Capitalisation array
                         index = 0
                         bSettings = False
-                        Apos = False
-                        T1 = False
-                        T2 = False
-                        T3 = False
-                        T4 = False
-                        T5 = False
-                        Word = False
-                        Upper2 = True
-                        Upper1 = False
-                        Subst = False
-                        Unicode = False
+                        bApostrophes = False
+                        bTemplates1 = False
+                        bTemplates2 = False
+                        bTemplates3 = False
+                        bTemplates4 = False
+                        bTemplates5 = False
+                        bWordCase = False
+                        bCaseWords = True
+                        bCamelChars = False
+                        bSubstList = False
+                        bUnicodeList = False
 
                         'If the setting in the .exe to save templates is turned on, the arrays are allowed to load up and clear the comitted templates.
                         If Settings.CheckBox46.Checked Then Settings.ListBox3.Items.Clear()
@@ -248,17 +248,17 @@ Partial Public Class Form1
                     Case "[camelchars]" 'Used to store the Capitalisation Camel Case array
                         index = 0
                         bSettings = False
-                        Apos = False
-                        T1 = False
-                        T2 = False
-                        T3 = False
-                        T4 = False
-                        T5 = False
-                        Word = False
-                        Upper2 = False
-                        Upper1 = True
-                        Subst = False
-                        Unicode = False
+                        bApostrophes = False
+                        bTemplates1 = False
+                        bTemplates2 = False
+                        bTemplates3 = False
+                        bTemplates4 = False
+                        bTemplates5 = False
+                        bWordCase = False
+                        bCaseWords = False
+                        bCamelChars = True
+                        bSubstList = False
+                        bUnicodeList = False
 
                         'If the setting in the .exe to save templates is turned on, the arrays are allowed to load up and clear the comitted templates.
                         If Settings.CheckBox51.Checked Then Settings.ListBox4.Items.Clear()
@@ -266,17 +266,17 @@ Partial Public Class Form1
                     Case "[substlist]"
                         index = 0
                         bSettings = False
-                        Apos = False
-                        T1 = False
-                        T2 = False
-                        T3 = False
-                        T4 = False
-                        T5 = False
-                        Word = False
-                        Upper2 = False
-                        Upper1 = False
-                        Subst = True
-                        Unicode = False
+                        bApostrophes = False
+                        bTemplates1 = False
+                        bTemplates2 = False
+                        bTemplates3 = False
+                        bTemplates4 = False
+                        bTemplates5 = False
+                        bWordCase = False
+                        bCaseWords = False
+                        bCamelChars = False
+                        bSubstList = True
+                        bUnicodeList = False
 
                         'If the setting in the .exe to save the substitution list is turned on, the arrays are allowed to load up and clear the previous list.
                         If Settings.CheckBox53.Checked Then Settings.ListBox5.Items.Clear()
@@ -284,17 +284,17 @@ Partial Public Class Form1
                     Case "[unicodelist]"
                         index = 0
                         bSettings = False
-                        Apos = False
-                        T1 = False
-                        T2 = False
-                        T3 = False
-                        T4 = False
-                        T5 = False
-                        Word = False
-                        Upper2 = False
-                        Upper1 = False
-                        Subst = False
-                        Unicode = True
+                        bApostrophes = False
+                        bTemplates1 = False
+                        bTemplates2 = False
+                        bTemplates3 = False
+                        bTemplates4 = False
+                        bTemplates5 = False
+                        bWordCase = False
+                        bCaseWords = False
+                        bCamelChars = False
+                        bSubstList = False
+                        bUnicodeList = True
 
                         'If the setting in the .exe to save the unicode list is turned on, the arrays are allowed to load up and clear the previous list.
                         If Settings.CheckBox63.Checked Then Settings.ListBox8.Items.Clear()
@@ -686,7 +686,7 @@ Partial Public Class Form1
                                     If nVal > nMax Then nVal = nMax
                                     Settings.NumericUpDown1.Value = nVal
                             End Select
-                        ElseIf (Apos = True) Then
+                        ElseIf (bApostrophes = True) Then
                             ' Blank lines are skipped without advancing the index, so the array
                             ' and list hold only non-empty entries with no gaps. The array is
                             ' grown by one element for each kept line.
@@ -697,7 +697,7 @@ Partial Public Class Form1
                                 Settings.ListBox1.Items.Add(readLine)
                                 index += 1
                             End If
-                        ElseIf (T1 = True) Then
+                        ElseIf (bTemplates1 = True) Then
                             ' Search templates are only kept while CheckBox42 is checked.
                             ' Otherwise the array keeps whatever it held before.
                             If Settings.CheckBox42.Checked And readLine <> "" Then
@@ -706,7 +706,7 @@ Partial Public Class Form1
                                 sRegExSearchArray(index) = readLine
                                 index += 1
                             End If
-                        ElseIf (T2 = True) Then
+                        ElseIf (bTemplates2 = True) Then
                             ' Replace templates follow the same CheckBox42 rule.
                             If Settings.CheckBox42.Checked And readLine <> "" Then
                                 'resize array by one 
@@ -714,7 +714,7 @@ Partial Public Class Form1
                                 sRegExReplaceArray(index) = readLine
                                 index += 1
                             End If
-                        ElseIf (T3 = True) Then
+                        ElseIf (bTemplates3 = True) Then
                             ' Date templates follow the same CheckBox42 rule.
                             If Settings.CheckBox42.Checked And readLine <> "" Then
                                 'resize array by one 
@@ -722,7 +722,7 @@ Partial Public Class Form1
                                 sDateArray(index) = readLine
                                 index += 1
                             End If
-                        ElseIf (T4 = True) Then
+                        ElseIf (bTemplates4 = True) Then
                             ' Tag templates follow the same CheckBox42 rule.
                             If Settings.CheckBox42.Checked And readLine <> "" Then
                                 'resize array by one 
@@ -730,7 +730,7 @@ Partial Public Class Form1
                                 sTagArray(index) = readLine
                                 index += 1
                             End If
-                        ElseIf (T5 = True) Then
+                        ElseIf (bTemplates5 = True) Then
                             ' Reformat templates follow the same CheckBox42 rule.
                             If Settings.CheckBox42.Checked And readLine <> "" Then
                                 'resize array by one 
@@ -738,7 +738,7 @@ Partial Public Class Form1
                                 sReformatArray(index) = readLine
                                 index += 1
                             End If
-                        ElseIf (Word = True) Then
+                        ElseIf (bWordCase = True) Then
                             ' WordCase entries go into both the array and ListBox7, so the two
                             ' stay in step, one item per element.
                             If Settings.CheckBox59.Checked And readLine <> "" Then
@@ -748,7 +748,7 @@ Partial Public Class Form1
                                 Settings.ListBox7.Items.Add(readLine)
                                 index += 1
                             End If
-                        ElseIf (Upper2 = True) Then
+                        ElseIf (bCaseWords = True) Then
                             ' The array and ListBox3 stay in step, one item per element.
                             If Settings.CheckBox46.Checked And readLine <> "" Then
                                 'resize array by one 
@@ -757,7 +757,7 @@ Partial Public Class Form1
                                 Settings.ListBox3.Items.Add(readLine)
                                 index += 1
                             End If
-                        ElseIf (Upper1 = True) Then
+                        ElseIf (bCamelChars = True) Then
                             ' The array and ListBox4 stay in step, one item per element.
                             If Settings.CheckBox51.Checked And readLine <> "" Then
                                 'resize array by one 
@@ -766,7 +766,7 @@ Partial Public Class Form1
                                 Settings.ListBox4.Items.Add(readLine)
                                 index += 1
                             End If
-                        ElseIf (Subst = True) Then
+                        ElseIf (bSubstList = True) Then
                             ' Each line has the form "key|value". The array keeps the whole line,
                             ' while the list shows a padded copy.
                             If Settings.CheckBox53.Checked And readLine <> "" Then
@@ -788,7 +788,7 @@ Partial Public Class Form1
                                 Settings.ListBox5.Items.Add(MyItem)
                                 index += 1
                             End If
-                        ElseIf (Unicode = True) Then
+                        ElseIf (bUnicodeList = True) Then
                             If Settings.CheckBox63.Checked And readLine <> "" Then
                                 Dim MyItem As String
                                 'resize array by one 
