@@ -1,10 +1,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-#End Region
-
     ''' <summary>
     ''' Matches the file name against the template in ComboBox7 and fills the day, month and year
     ''' fields plus the text before and after the date. For example, the template "yyyy-mm-dd" and

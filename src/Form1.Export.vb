@@ -24,7 +24,7 @@ Partial Public Class Form1
         ' Counted once before the dialog opens. Zero selected rows means every row is exported,
         ' otherwise only the selected ones.
         Rows = DataGridView1.SelectedRows.Count
-        Dim onedrive As String = ""
+        Dim sPathCell As String = ""
 
         Dim sFilename As String = ""
         Dim sPrefix As String = ""
@@ -34,7 +34,7 @@ Partial Public Class Form1
         ' The delimiter is used only by the CSV branch.
         Dim sString As String = My.Forms.SaveOptions.TextBox2.Text 'The delimeter selected
 
-        Dim keeperA() As String
+        Dim sPrefixWords() As String
         Dim sId3Length As String = ""
         Dim oID3 As New ID3
 
@@ -106,8 +106,8 @@ Partial Public Class Form1
                         If My.Forms.SaveOptions.CheckBox4.Checked = True Then
                             ' Folder and file name are written with no gap between them, so the
                             ' line shows a full path.
-                            onedrive = DataGridView1.Rows.Item(i).Cells.Item(3).Value.ToString
-                            sSpaces = sSpaces & onedrive
+                            sPathCell = DataGridView1.Rows.Item(i).Cells.Item(3).Value.ToString
+                            sSpaces = sSpaces & sPathCell
 
                         End If
 
@@ -207,11 +207,11 @@ Partial Public Class Form1
                             ' space-separated word is numeric and above zero. "03 Title" becomes
                             ' "Title", while "00 Intro" stays as it is. A prefix made only of
                             ' digits with no space, such as "1999", becomes empty.
-                            keeperA = Split(sPrefix, " ")
+                            sPrefixWords = Split(sPrefix, " ")
                             ' AndAlso keeps CInt from being evaluated on a word that is not
                             ' numeric.
-                            If IsNumeric(keeperA(0)) AndAlso CInt(keeperA(0)) > 0 Then
-                                sPrefix = LTrim(Mid(sPrefix, Len(keeperA(0)) + 1))
+                            If IsNumeric(sPrefixWords(0)) AndAlso CInt(sPrefixWords(0)) > 0 Then
+                                sPrefix = LTrim(Mid(sPrefix, Len(sPrefixWords(0)) + 1))
                             End If
 
                         End If
@@ -306,9 +306,9 @@ Partial Public Class Form1
 
                         If My.Forms.SaveOptions.CheckBox9.Checked = True Then
 
-                            keeperA = Split(sPrefix, " ")
-                            If IsNumeric(keeperA(0)) AndAlso CInt(keeperA(0)) > 0 Then
-                                sPrefix = LTrim(Mid(sPrefix, Len(keeperA(0)) + 1))
+                            sPrefixWords = Split(sPrefix, " ")
+                            If IsNumeric(sPrefixWords(0)) AndAlso CInt(sPrefixWords(0)) > 0 Then
+                                sPrefix = LTrim(Mid(sPrefix, Len(sPrefixWords(0)) + 1))
                             End If
 
                         End If

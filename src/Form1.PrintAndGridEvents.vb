@@ -46,7 +46,7 @@ Partial Public Class Form1
                 fX.Add(nLeftMargin)
                 fw.Add(nColumnWidth)
                 fColType.Add(c.GetType)
-                nLeftMargin = nLeftMargin + CShort(nColumnWidth)
+                nLeftMargin = nLeftMargin + nColumnWidth
             Next
         End If
 
@@ -96,7 +96,7 @@ Partial Public Class Form1
                     End If
 
                     ' Moves down before drawing, so the first row lands under the column headers.
-                    nTopMargin = nTopMargin + CShort(nRowsPerPage)
+                    nTopMargin = nTopMargin + nRowsPerPage
                     nCount = 0
 
                     ' Cells are matched to the page-1 lists by position, so the column set must

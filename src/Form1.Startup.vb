@@ -1,10 +1,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "Global_Variables"
-
-#End Region
-
 #Region "check_states"
     'checkstate to integer
     Private Function nChk(ByVal CheckState As String) As Integer

@@ -386,7 +386,7 @@ Public Class ID3
         Dim dataSize As Integer
         Dim lng As String = ""
 
-        Dim shorDesc As String = ""
+        Dim sShortDesc As String = ""
         Dim comments As String = ""
 
 
@@ -486,30 +486,30 @@ Public Class ID3
                 If encoding = 1 Then
                     dataSize = Len(frame.info) - 3
 
-                    While (Right(shorDesc, 2) <> Chr(0) & Chr(0))
-                        shorDesc = Mid(frame.info, 4, dataSize)
+                    While (Right(sShortDesc, 2) <> Chr(0) & Chr(0))
+                        sShortDesc = Mid(frame.info, 4, dataSize)
                         dataSize = dataSize - 1
                     End While
 
-                    shorDesc = Mid(shorDesc, 1, Len(shorDesc) - 2)
+                    sShortDesc = Mid(sShortDesc, 1, Len(sShortDesc) - 2)
 
 
-                    shorDesc = FromUnicode(shorDesc)
+                    sShortDesc = FromUnicode(sShortDesc)
                     comments = Mid(frame.info, dataSize + 5)
                     comments = FromUnicode(comments)
 
                 ElseIf encoding = 0 Then
                     dataSize = 4
-                    While (Right(shorDesc, 1) <> Chr(0)) And dataSize <= Len(frame.info)
-                        shorDesc = Mid(frame.info, 4, dataSize - 3)
+                    While (Right(sShortDesc, 1) <> Chr(0)) And dataSize <= Len(frame.info)
+                        sShortDesc = Mid(frame.info, 4, dataSize - 3)
                         dataSize = dataSize + 1
                     End While
-                    shorDesc = Mid(shorDesc, 1, Len(shorDesc) - 1)
+                    sShortDesc = Mid(sShortDesc, 1, Len(sShortDesc) - 1)
                     comments = Mid(frame.info, dataSize)
                 End If
 
 
-                id3Info.USLT(id3Info.nbUSLT).shortDesc = shorDesc
+                id3Info.USLT(id3Info.nbUSLT).shortDesc = sShortDesc
                 id3Info.USLT(id3Info.nbUSLT).comments = comments
                 id3Info.nbUSLT = id3Info.nbUSLT + 1
             Case "COMM", "COM"
@@ -520,30 +520,30 @@ Public Class ID3
                 If encoding = 1 Then
                     dataSize = Len(frame.info) - 3
 
-                    While (Right(shorDesc, 2) <> Chr(0) & Chr(0))
-                        shorDesc = Mid(frame.info, 4, dataSize)
+                    While (Right(sShortDesc, 2) <> Chr(0) & Chr(0))
+                        sShortDesc = Mid(frame.info, 4, dataSize)
                         dataSize = dataSize - 1
                     End While
 
-                    shorDesc = Mid(shorDesc, 1, Len(shorDesc) - 2)
+                    sShortDesc = Mid(sShortDesc, 1, Len(sShortDesc) - 2)
 
 
-                    shorDesc = FromUnicode(shorDesc)
+                    sShortDesc = FromUnicode(sShortDesc)
                     comments = Mid(frame.info, dataSize + 5)
                     comments = FromUnicode(comments)
 
                 ElseIf encoding = 0 Then
                     dataSize = 4
-                    While (Right(shorDesc, 1) <> Chr(0)) And dataSize <= Len(frame.info)
-                        shorDesc = Mid(frame.info, 4, dataSize - 3)
+                    While (Right(sShortDesc, 1) <> Chr(0)) And dataSize <= Len(frame.info)
+                        sShortDesc = Mid(frame.info, 4, dataSize - 3)
                         dataSize = dataSize + 1
                     End While
-                    shorDesc = Mid(shorDesc, 1, Len(shorDesc) - 1)
+                    sShortDesc = Mid(sShortDesc, 1, Len(sShortDesc) - 1)
                     comments = Mid(frame.info, dataSize)
                 End If
 
 
-                id3Info.COMM(id3Info.nbCOMM).shortDesc = shorDesc
+                id3Info.COMM(id3Info.nbCOMM).shortDesc = sShortDesc
                 id3Info.COMM(id3Info.nbCOMM).comments = comments
                 id3Info.nbCOMM = id3Info.nbCOMM + 1
             Case "APIC"
@@ -551,44 +551,44 @@ Public Class ID3
 
                 ReDim Preserve id3Info.APIC(id3Info.nbAPIC)
                 dataSize = 1
-                shorDesc = ""
-                While Right(shorDesc, 1) <> vbNullChar
-                    shorDesc = Mid(frame.info, 1, dataSize)
+                sShortDesc = ""
+                While Right(sShortDesc, 1) <> vbNullChar
+                    sShortDesc = Mid(frame.info, 1, dataSize)
                     dataSize = dataSize + 1
                 End While
 
-                id3Info.APIC(id3Info.nbAPIC).Type_Mime = Mid(shorDesc, 1, Len(shorDesc) - 1)
+                id3Info.APIC(id3Info.nbAPIC).Type_Mime = Mid(sShortDesc, 1, Len(sShortDesc) - 1)
                 id3Info.APIC(id3Info.nbAPIC).Picture_Type = Asc(Mid(frame.info, dataSize, 1))
 
                 d = dataSize + 1
 
                 If encoding = 0 Then
                     dataSize = 1
-                    shorDesc = ""
-                    While Right(shorDesc, 1) <> vbNullChar
-                        shorDesc = Mid(frame.info, d, dataSize)
+                    sShortDesc = ""
+                    While Right(sShortDesc, 1) <> vbNullChar
+                        sShortDesc = Mid(frame.info, d, dataSize)
                         dataSize = dataSize + 1
                     End While
-                    If Mid(shorDesc, 1, Len(shorDesc) - 1) = "" Then
+                    If Mid(sShortDesc, 1, Len(sShortDesc) - 1) = "" Then
                         dataSize = dataSize - 1
                     End If
 
-                    id3Info.APIC(id3Info.nbAPIC).Picture_Descr = Mid(shorDesc, 1, Len(shorDesc) - 1)
+                    id3Info.APIC(id3Info.nbAPIC).Picture_Descr = Mid(sShortDesc, 1, Len(sShortDesc) - 1)
                 ElseIf encoding = 1 Then
 
                     dataSize = 1
-                    shorDesc = ""
+                    sShortDesc = ""
 
-                    While Right(shorDesc, 2) <> vbNullChar & vbNullChar
-                        shorDesc = Mid(frame.info, d, dataSize)
+                    While Right(sShortDesc, 2) <> vbNullChar & vbNullChar
+                        sShortDesc = Mid(frame.info, d, dataSize)
                         dataSize = dataSize + 1
                     End While
                     If Right(Mid(frame.info, d, dataSize + 1), 2) = vbNullChar & vbNullChar Then
-                        shorDesc = Mid(frame.info, d, dataSize)
+                        sShortDesc = Mid(frame.info, d, dataSize)
                         dataSize = dataSize + 1
                     End If
 
-                    id3Info.APIC(id3Info.nbAPIC).Picture_Descr = FromUnicode(Microsoft.VisualBasic.Left(shorDesc, Len(shorDesc) - 2))
+                    id3Info.APIC(id3Info.nbAPIC).Picture_Descr = FromUnicode(Microsoft.VisualBasic.Left(sShortDesc, Len(sShortDesc) - 2))
 
                 End If
                 id3Info.APIC(id3Info.nbAPIC).sPicture_Data = Mid(frame.info, d + dataSize)
@@ -601,7 +601,7 @@ Public Class ID3
 
                 ReDim Preserve id3Info.APIC(id3Info.nbAPIC)
                 dataSize = 1
-                shorDesc = ""
+                sShortDesc = ""
 
                 id3Info.APIC(id3Info.nbAPIC).Image_Format = Mid(frame.info, 1, 3)
 
@@ -612,17 +612,17 @@ Public Class ID3
 
                 d = dataSize + 1
                 dataSize = 1
-                shorDesc = ""
-                While Right(shorDesc, 1) <> vbNullChar
-                    shorDesc = Mid(frame.info, d, dataSize)
+                sShortDesc = ""
+                While Right(sShortDesc, 1) <> vbNullChar
+                    sShortDesc = Mid(frame.info, d, dataSize)
                     dataSize = dataSize + 1
                 End While
 
-                If Mid(shorDesc, 1, Len(shorDesc) - 1) = "" Then
+                If Mid(sShortDesc, 1, Len(sShortDesc) - 1) = "" Then
                     dataSize = dataSize - 1
                 End If
 
-                id3Info.APIC(id3Info.nbAPIC).Picture_Descr = Mid(shorDesc, 1, Len(shorDesc) - 1)
+                id3Info.APIC(id3Info.nbAPIC).Picture_Descr = Mid(sShortDesc, 1, Len(sShortDesc) - 1)
 
                 id3Info.APIC(id3Info.nbAPIC).sPicture_Data = Mid(frame.info, d + dataSize)
 
@@ -650,14 +650,14 @@ Public Class ID3
         Dim bytes() As Byte
         Dim iGreyDate As Date
         Dim sLevel3Date As String = ""
-        Dim Header_origional As Id3v2Header
+        Dim Header_original As Id3v2Header
 
-        Header_origional = New Id3v2Header
+        Header_original = New Id3v2Header
         Header = New Id3v2Header
         frameHeader = New ID3v2FrameHeader
         frame = New ID3v2Frame
 
-        Header_origional.Initialize()
+        Header_original.Initialize()
 
         If (Exists(Filename)) Then
 
@@ -667,16 +667,16 @@ Public Class ID3
 
             If FileLen(Filename) > 128 Then
                 FileOpen(1, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
-                FileGet(1, Header_origional.Identifier)
+                FileGet(1, Header_original.Identifier)
 
-                FileGet(1, Header_origional.version1)
-                FileGet(1, Header_origional.version2)
-                FileGet(1, Header_origional.Flags)
-                FileGet(1, Header_origional.Size)
+                FileGet(1, Header_original.version1)
+                FileGet(1, Header_original.version2)
+                FileGet(1, Header_original.Flags)
+                FileGet(1, Header_original.Size)
                 FileClose(1)
             End If
 
-            iOrigSize = BitsToLow(Header_origional.Size)
+            iOrigSize = BitsToLow(Header_original.Size)
 
             For i = 1 To id3Info.nbTTAG
                 frameHeader.Initialize()
@@ -858,7 +858,7 @@ Public Class ID3
             sLevel3Date = iGreyDate.ToString("yyMMMddhhmmss")
             My.Computer.FileSystem.MoveFile(Filename, (Filename & "." & sLevel3Date & ".bak"))
 
-            If Header_origional.Identifier = "ID3" Then '... replace tag
+            If Header_original.Identifier = "ID3" Then '... replace tag
                 sfile = Microsoft.VisualBasic.Mid(sfile, iOrigSize + 11)
             End If
 
@@ -1007,7 +1007,7 @@ Public Class ID3
         Dim nbFrames As Double
         Dim nbBytes As Double
         Dim vbr As Byte
-        Dim brind As Double
+        Dim nSampleRate As Double
         Dim h2, h3 As Byte
 
         vbr = 2
@@ -1071,16 +1071,16 @@ Public Class ID3
             output = Mid(output, 5, 2)
 
             If output = "00" Then
-                brind = 44100
+                nSampleRate = 44100
             End If
             If output = "01" Then
-                brind = 48000
+                nSampleRate = 48000
             End If
             If output = "10" Then
-                brind = 32000
+                nSampleRate = 32000
             End If
             If output = "11" Then
-                brind = 32000
+                nSampleRate = 32000
             End If
             If nbBytes <= 0 Or nbFrames <= 0 Then
                 vbr = 0
@@ -1089,7 +1089,7 @@ Public Class ID3
         End If
         If vbr = 1 Then
             frameSize = Math.Round(nbBytes / nbFrames, 0)
-            dur = Math.Round(frameSize * brind / 144 / 1000, 0)
+            dur = Math.Round(frameSize * nSampleRate / 144 / 1000, 0)
             bitrate = dur * Val(1000)
             Return Int(audiosize * Val(8) / bitrate)
         Else
@@ -1621,8 +1621,7 @@ Public Class ID3
         Return PLUGIN_Shortname
     End Function
     Public Function Description() As String Implements ID3Parser.Description
-        Dim PLUGIN_Description As String = ""
-        Return PLUGIN_Description
+        Return ""
     End Function
 #End Region
 
