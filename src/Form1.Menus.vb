@@ -192,12 +192,12 @@ Partial Public Class Form1
     Private Sub RemoveSelectedFilesFromListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveSelectedFilesFromListToolStripMenuItem.Click
 
         Dim iCount, i As Integer
-        Dim nn As String
+        Dim sPlural As String
 
         ' Capture the count before any row is removed, because SelectedRows shrinks during the
         ' loop. The message below needs the original number.
         iCount = DataGridView1.SelectedRows.Count
-        nn = ""
+        sPlural = ""
 
         If iCount > 0 Then
             ' Removal is refused while nSimIndex is non-zero. That is the same rule the sort
@@ -213,9 +213,9 @@ Partial Public Class Form1
                     ' Pluralise the message unless exactly one file went. For example, 1 gives "1
                     ' file removed" and 3 gives "3 files removed".
                     If iCount <> 1 Then
-                        nn = "s"
+                        sPlural = "s"
                     End If
-                    MessageBox.Show(iCount.ToString + " file" + nn + " removed", "FFR Plus Selected Files", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                    MessageBox.Show(iCount.ToString + " file" + sPlural + " removed", "FFR Plus Selected Files", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                 End If
                 ' Rewrite the index column so it runs 1..n again with no gaps. Removing row 2 of 4
                 ' leaves indices 1, 2, 3.
